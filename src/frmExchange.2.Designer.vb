@@ -1,0 +1,54 @@
+Partial Class frmExchange
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtChart As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtSuname As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtAge As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents dtpIbymd As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtSayu As DevComponents.DotNetBar.Controls.RichTextBoxEx
+    Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents dtpTime As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX15 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
+    Public WithEvents cmbJinchal As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents ExpandablePanel2 As DevComponents.DotNetBar.ExpandablePanel
+    Friend WithEvents GroupPanel1 As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents chk_Exchange As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents dtpEymd As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents dtpSymd As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX12 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents dtpTeymd As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents txtOBsCode As DevComponents.DotNetBar.Controls.MaskedTextBoxAdv
+    Friend WithEvents PanelEx2 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents btn_mExit As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btn_mDelete As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btn_mSave As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents com_saup As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents lab_saup As DevComponents.DotNetBar.LabelX
+    Friend WithEvents ExpandablePanel1 As DevComponents.DotNetBar.ExpandablePanel
+    Friend WithEvents lab_auto As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtDong As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtSil As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtBed As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents sprChange As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprChange_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents dtpYmd As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents grpBedReason As DevComponents.DotNetBar.Controls.GroupPanel
+    Friend WithEvents txtReason As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents lblReason As DevComponents.DotNetBar.LabelX
+    Friend WithEvents optBedReason2 As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents optBedReason1 As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents optBedReason0 As DevComponents.DotNetBar.Controls.CheckBoxX
+    Public WithEvents cmbOJinchal As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents chkNotDeferBed As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents chkPRNExchange As DevComponents.DotNetBar.Controls.CheckBoxX
+End Class

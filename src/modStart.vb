@@ -1,0 +1,113 @@
+Imports System.Configuration
+Imports System.Globalization
+Imports MySql.Data.MySqlClient
+Imports pelnodexModCommon.modCommon
+
+''' <summary>
+''' The start: does what the EMR shell did before opening one of these forms.
+''' </summary>
+Module modStart
+
+    Public SignedInUser As pelnodexVarSetup.clsVarSetup.userRecord
+
+    Private Const Usage As String =
+        "fentaDex <form> [arguments]" & vbLf &
+        "  frmLicenseExchange <kind> <licence no> [baseKind] [yyyyMMdd] [hanbang Y/N]"
+
+    Public Sub Main(ByVal args() As String)
+        Dim frm As Form
+
+        KoreanCulture()
+        If args.Length = 0 Then
+            Console.WriteLine(Usage)
+            Exit Sub
+        End If
+        Connect(ConfigurationManager.AppSettings, ConfigurationManager.ConnectionStrings("fentaDex").ConnectionString)
+        frm = PrepareForm(args)
+        If frm Is Nothing Then
+            Console.WriteLine(Usage)
+            Exit Sub
+        End If
+        frm.ShowDialog()
+        If TypeOf frm Is frmLicenseExchange Then
+            With CType(frm, frmLicenseExchange)
+                Console.WriteLine(If(.exChange, .docKind & " " & .docMeonheo, "취소"))
+            End With
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The forms' Format, CDate and IsDate calls assume Korean Windows (short dates yyyy-MM-dd).
+    ''' </summary>
+    Public Sub KoreanCulture()
+        Dim ko As New CultureInfo("ko-KR")
+        Threading.Thread.CurrentThread.CurrentCulture = ko
+        Threading.Thread.CurrentThread.CurrentUICulture = ko
+    End Sub
+
+    ''' <summary>
+    ''' Fills WSREC, WKSREC and BaseListR from the settings, opens myCon and reads the signed-in user.
+    ''' </summary>
+    Public Sub Connect(ByVal settings As Specialized.NameValueCollection, ByVal connectionString As String)
+        With WSREC
+            .DBDir = settings("WSREC.DBDir")
+            .JinryoDir = settings("WSREC.JinryoDir")
+            .MisDir = settings("WSREC.MisDir")
+            .Setup103 = settings("WSREC.Setup103")
+            .Setup153 = settings("WSREC.Setup153")
+            .Setup174 = settings("WSREC.Setup174")
+            .Setup237 = settings("WSREC.Setup237")
+            .Setup247 = settings("WSREC.Setup247")
+            .PassYn = CBool(settings("WSREC.PassYn"))
+        End With
+        For saup As Integer = 1 To WKSREC.Length - 1
+            With WKSREC(saup)
+                .kSetup4 = settings("WKSREC(" & saup & ").kSetup4") & ""
+                .kSetup10 = settings("WKSREC(" & saup & ").kSetup10") & ""
+                .Myung1 = settings("WKSREC(" & saup & ").Myung1") & ""
+                .Myung2 = settings("WKSREC(" & saup & ").Myung2") & ""
+            End With
+        Next
+        BaseListR.병동.병동퇴원 = CBool(settings("BaseListR.병동.병동퇴원"))
+        BaseListR.병동.병동부터퇴원진행 = CBool(settings("BaseListR.병동.병동부터퇴원진행"))
+        BaseListR.EMR인증.사용 = CBool(settings("BaseListR.EMR인증.사용"))
+
+        myCon = New MySqlConnection(connectionString)
+        myCon.Open()
+
+        Dim wTable As DataTable = My_SELECT(myCon, "SELECT * FROM user WHERE user_id = '" & MySqlHelper.EscapeString(settings("UserID")) & "'", WSREC.DBDir)
+        If wTable.Rows.Count > 0 Then
+            With wTable.Rows(0)
+                SignedInUser.ID = .Item("user_id") & ""
+                SignedInUser.Name = .Item("user_name") & ""
+                SignedInUser.Part = .Item("user_part") & ""
+                SignedInUser.Bu = .Item("user_bu") & ""
+                SignedInUser.Jinchal = .Item("user_jinchal") & ""
+            End With
+        End If
+        USERNAME = SignedInUser.ID
+    End Sub
+
+    ''' <summary>
+    ''' Creates the form named by args(0) and sets it up as the shell did; Nothing for an unknown form.
+    ''' </summary>
+    Public Function PrepareForm(ByVal args() As String) As Form
+        Dim a As New List(Of String)(args)
+        While a.Count < 8
+            a.Add("")
+        End While
+
+        Select Case a(0)
+            Case "frmLicenseExchange"
+                Dim frm As New frmLicenseExchange
+                frm.ExUsrR = SignedInUser
+                frm.baseKind = a(3)
+                frm.Ymd = If(a(4) = "", Format(Now, "yyyyMMdd"), a(4))
+                frm.Hanbang = (UCase(a(5)) = "Y")
+                frm.licenseLoad(a(1), a(2))
+                Return frm
+        End Select
+        Return Nothing
+    End Function
+
+End Module

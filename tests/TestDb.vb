@@ -1,0 +1,71 @@
+Imports System.Configuration
+Imports MySql.Data.MySqlClient
+Imports pelnodexModCommon.modCommon
+Imports Xunit
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Joins the program as its start does (settings, connection, signed-in user) on fresh sample data.
+''' </summary>
+Public Module TestDb
+
+    Public Sub Fresh()
+        fentaDex.modStart.KoreanCulture()
+        If myCon Is Nothing Then
+            Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
+            Dim config = ConfigurationManager.OpenMappedExeConfiguration(
+                New ExeConfigurationFileMap With {.ExeConfigFilename = IO.Path.Combine(dir, "fentaDex.exe.config")},
+                ConfigurationUserLevel.None)
+            Dim settings As New Specialized.NameValueCollection
+            For Each kv As KeyValueConfigurationElement In config.AppSettings.Settings
+                settings(kv.Key) = kv.Value
+            Next
+            fentaDex.modStart.Connect(settings, config.ConnectionStrings.ConnectionStrings("fentaDex").ConnectionString)
+        End If
+        Dim script As New MySqlScript(myCon, IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "sample.sql")))
+        script.Execute()
+        myCon.ChangeDatabase(WSREC.DBDir)
+    End Sub
+
+    Public Function Scalar(ByVal sql As String) As String
+        Return My_SELECT(myCon, sql, WSREC.DBDir).Rows(0)(0) & ""
+    End Function
+
+End Module
+
+''' <summary>
+''' Answers the message boxes that a job shows, in order, and keeps their texts; unanswered ones get OK/Yes.
+''' </summary>
+Public Class MessageBoxes
+    Implements IDisposable
+
+    Public ReadOnly Texts As New List(Of String)
+    Private ReadOnly answers As Queue(Of DialogResult)
+    Private WithEvents timer As New Timer With {.Interval = 30}
+
+    Public Sub New(ParamArray answers() As DialogResult)
+        Me.answers = New Queue(Of DialogResult)(answers)
+        timer.Start()
+    End Sub
+
+    Private Sub timer_Tick(sender As Object, e As EventArgs) Handles timer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
+                Texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                f.DialogResult = If(answers.Count > 0, answers.Dequeue(), DialogResult.Yes)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>The last message shown, or "".</summary>
+    Public ReadOnly Property Last As String
+        Get
+            Return If(Texts.Count > 0, Texts(Texts.Count - 1), "")
+        End Get
+    End Property
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        timer.Dispose()
+    End Sub
+End Class

@@ -1,5 +1,5 @@
 Imports System.Drawing.Printing
-Imports cspModCommon
+Imports pelnodexModCommon
 Imports MySql.Data.MySqlClient
 
 Public Class PrintTransfer
@@ -64,10 +64,10 @@ Public Class PrintTransfer
     End Sub
 
     Function GetBmpList() As List(Of Bitmap)
-        Dim PD As New cspDrawPrint.clsDrawPrint
+        Dim PD As New pelnodexDrawPrint.clsDrawPrint
         Dim resultList As New List(Of Bitmap)
 
-        PD.Set_Position_Bmp(cspDrawPrint.KindOfPrintPage.ClinicMode, 100, 150, False)
+        PD.Set_Position_Bmp(pelnodexDrawPrint.KindOfPrintPage.ClinicMode, 100, 150, False)
         Do
             ' nowPage is raised before drawing, so it holds the 1-based page being drawn.
             prtR.nowPage += 1
@@ -80,7 +80,7 @@ Public Class PrintTransfer
     End Function
 
     Private Sub p(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs)
-        Dim PD As New cspDrawPrint.clsDrawPrint
+        Dim PD As New pelnodexDrawPrint.clsDrawPrint
         PD.Set_Position(e, 100, 150, 0, 0)
         prtR.nowPage += 1
         transferPrintForm(PD)
@@ -93,7 +93,7 @@ Public Class PrintTransfer
         End If
     End Sub
 
-    Private Sub transferPrintForm(ByVal dPrt As cspDrawPrint.clsDrawPrint)
+    Private Sub transferPrintForm(ByVal dPrt As pelnodexDrawPrint.clsDrawPrint)
         dPrt.Font("돋움", 20, FontStyle.Bold, GraphicsUnit.Point, 1, False)
         dPrt.myCelText_ForVB("Transfer Note", 7, 13, 3, 95, "C")
 
@@ -124,7 +124,7 @@ Public Class PrintTransfer
 
     End Sub
 
-    Private Sub transferPrintData(ByVal dPrt As cspDrawPrint.clsDrawPrint)
+    Private Sub transferPrintData(ByVal dPrt As pelnodexDrawPrint.clsDrawPrint)
         Dim i, saveI, lineIndex As Integer
         With prtR.bshR
             ' The page counter is shown only on multi-page notes.
@@ -138,7 +138,7 @@ Public Class PrintTransfer
             dPrt.Font("돋움", 10, FontStyle.Bold, GraphicsUnit.Point, 1, False)
             dPrt.myCelText_ForVB(.Chart, 13, 16, 38, 50, "L")
             dPrt.myCelText_ForVB(.Sex & "/" & .Nai, 13, 16, 59, 72, "L")
-            dPrt.myCelText_ForVB(cspModCommon.clsIt.GetBsCodeStr(.bsCode), 13, 16, 82, 95, "L")
+            dPrt.myCelText_ForVB(pelnodexModCommon.clsIt.GetBsCodeStr(.bsCode), 13, 16, 82, 95, "L")
             ' Prints an 8-digit value as 0000-00-00, e.g. 12345678 becomes 1234-56-78.
             dPrt.myCelText_ForVB(Format(Val(.Ymd), "0000-00-00"), 16, 19, 13, 26, "L")
             dPrt.myCelText_ForVB(jinchalMyungSeek(.Jinchal, .Ymd, ""), 16, 19, 38, 50, "L")

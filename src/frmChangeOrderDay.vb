@@ -1,10 +1,10 @@
 Imports DevComponents.DotNetBar
 Imports System.Resources
 Imports MySql.Data.MySqlClient
-Imports cspModCommon.modCommon
+Imports pelnodexModCommon.modCommon
 Imports fentaDex.modExchange
 Public Class frmChangeOrderDay
-    Public mUsrR As cspVarSetup.clsVarSetup.userRecord
+    Public mUsrR As pelnodexVarSetup.clsVarSetup.userRecord
 
     Private Sub frmChangeOrderDay_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim dt As New DataTable

@@ -14,7 +14,7 @@ Public Class frmCovidNatlSupport
         ' Returns False without filling the form when either the stay or its record is not found.
         If itReadFromChart(itR, Chart, Ibymd) = False Then Return False
         '아래 과목 장기 특정기호 받아서 사용
-        If chReadFromChart(chR, itR.Chart, itR.Ibymd, Yuhyung, Ymd) = False Then Return False
+        If chReadFromChart(chR, itR.Chart, itR.AdmissionDate, Yuhyung, Ymd) = False Then Return False
         With itR
             .Yuhyung = Yuhyung
             .Sex = modCommon.sexSeek(.Jumin)
@@ -32,7 +32,7 @@ Public Class frmCovidNatlSupport
         txtChart.Text = itR.Chart
         txtSuname.Text = itR.Suname
         txtAge.Text = itR.Sex & "/" & itR.Age
-        dtpIbymd.Text = modCommon.Dtrim(itR.Ibymd)
+        dtpIbymd.Text = modCommon.Dtrim(itR.AdmissionDate)
         ' Val drops non-digits before the mask is applied, and an empty code stays empty.
         txtBsCode.Text = IIf(Trim(itR.bsCode) = "", "", Format(Val(itR.bsCode), "000/0000/00"))
 
@@ -113,7 +113,7 @@ Public Class frmCovidNatlSupport
         ' Lists every support record starting on or before Ymd, whatever its end date.
         Query = " SELECT * FROM ich
             WHERE ch_chart = '" & sqlValue(itR.Chart) & "' 
-            AND ch_ibymd = '" & sqlValue(itR.Ibymd) & "' 
+            AND ch_ibymd = '" & sqlValue(itR.AdmissionDate) & "' 
             AND ch_yuhyung = '" & sqlValue(itR.Yuhyung) & "' 
             AND ch_startymd <= '" & sqlValue(Ymd) & "' 
             AND ch_jabo = '3' 
@@ -200,8 +200,8 @@ Public Class frmCovidNatlSupport
         With chR
             .itAuto = itR.Auto
             .Chart = itR.Chart
-            .Ibymd = itR.Ibymd
-            .Yuhyung = itR.Yuhyung
+            .AdmissionDate = itR.AdmissionDate
+            .SpecialCategory = itR.Yuhyung
 
             .Startymd = Format(dtpSymd.Value, "yyyyMMdd")
             .Endymd = Format(dtpEymd.Value, "yyyyMMdd")
@@ -246,7 +246,7 @@ Public Class frmCovidNatlSupport
 
             ' Only the start date is tested against existing Z002/Z009 records. An open record
             ' with an empty end counts as still covering it.
-            If covidExist(.Chart, .Ibymd, .Yuhyung, .Startymd) = True Then
+            If covidExist(.Chart, .AdmissionDate, .SpecialCategory, .Startymd) = True Then
                 MsgBox("코로나19 국비지원으로 등록된 자료가 있습니다.!!", MsgBoxStyle.Information, "예 시 시 스 템 (주)")
                 Return False
             End If
@@ -275,7 +275,7 @@ Public Class frmCovidNatlSupport
                         In_ChR.Gubun = "1"
                         chTableInsert(In_ChR)
                         ' The log row is written with the Auto value read back after the insert.
-                        In_ChR.Auto = ichAutoSeek(In_ChR.itAuto, In_ChR.Chart, In_ChR.Ibymd)
+                        In_ChR.Auto = ichAutoSeek(In_ChR.itAuto, In_ChR.Chart, In_ChR.AdmissionDate)
                         chLogTableInsert(In_ChR, "코로나19국비등록", mUsrR.ID)
                     Else
                         In_ChR.Auto = 0
@@ -290,7 +290,7 @@ Public Class frmCovidNatlSupport
                         In_ChR.inUser = modCommon.USERNAME
 
                         chTableInsert(In_ChR)
-                        In_ChR.Auto = ichAutoSeek(In_ChR.itAuto, In_ChR.Chart, In_ChR.Ibymd)
+                        In_ChR.Auto = ichAutoSeek(In_ChR.itAuto, In_ChR.Chart, In_ChR.AdmissionDate)
                         chLogTableInsert(In_ChR, "코로나19국비등록", mUsrR.ID)
                     End If
 
@@ -308,7 +308,7 @@ Public Class frmCovidNatlSupport
             Else
                 In_ChR = chR
                 chTableInsert(In_ChR)
-                In_ChR.Auto = ichAutoSeek(In_ChR.itAuto, In_ChR.Chart, In_ChR.Ibymd)
+                In_ChR.Auto = ichAutoSeek(In_ChR.itAuto, In_ChR.Chart, In_ChR.AdmissionDate)
                 chLogTableInsert(In_ChR, "코로나19국비등록", mUsrR.ID)
             End If
             Me.Close()

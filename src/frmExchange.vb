@@ -10,7 +10,7 @@ Partial Public Class frmExchange
     Public NJinchal As String
     Public NYmd As String
     Public NBsCode As String
-    Public mUsrR As cspVarSetup.clsVarSetup.userRecord
+    Public mUsrR As pelnodexVarSetup.clsVarSetup.userRecord
 
     Private FormLoadChk As Boolean = False
 
@@ -20,19 +20,11 @@ Partial Public Class frmExchange
         InitializeComponent()
     End Sub
 
-    ''' <summary>
-    ''' Escapes the value for use inside a quoted MySQL string literal; Nothing becomes an empty
-    ''' string.
-    ''' </summary>
-    Private Function SqlText(value As String) As String
-        Return MySqlHelper.EscapeString(If(value, ""))
-    End Function
-
     Public Function firstSetting() As Boolean
         Dim result As Boolean
         Dim rec As modExchange.itRecord
         rec = Nothing
-        cspModComSpread.modComSpread.SpreadSetCursor(Me)
+        pelnodexModComSpread.modComSpread.SpreadSetCursor(Me)
         ' Key columns stay in the sheet for lookups but are hidden from the user.
         With sprChange.Sheets(0)
             .Columns(.Columns("jincode").Index).Visible = False
@@ -72,7 +64,7 @@ Partial Public Class frmExchange
         ' Sorting by code, then newest start date first, puts each doctor's latest row first. The
         ' duplicate check below keeps only that row.
         sql &= " ORDER BY doctor_code ASC, doctor_ymd DESC "
-        dt = cspModCommon.modCommon.My_SELECT(cspModCommon.modCommon.myCon, sql, cspModCommon.modCommon.WSREC.DBDir)
+        dt = pelnodexModCommon.modCommon.My_SELECT(pelnodexModCommon.modCommon.myCon, sql, pelnodexModCommon.modCommon.WSREC.DBDir)
         ' With no valid doctors the list is left empty.
         If dt.Rows.Count < 1 Then
             dt.Dispose()
@@ -114,7 +106,7 @@ Partial Public Class frmExchange
         sql = sql & " AND bsh_ibymd = '" & SqlText(Ibymd) & "' "
         sql = sql & " AND bsh_ymd <= '" & SqlText(Ymd) & "' "
         sql &= " ORDER BY bsh_ymd DESC "
-        dt = cspModCommon.modCommon.My_SELECT(cspModCommon.modCommon.myCon, sql, cspModCommon.modCommon.WSREC.DBDir)
+        dt = pelnodexModCommon.modCommon.My_SELECT(pelnodexModCommon.modCommon.myCon, sql, pelnodexModCommon.modCommon.WSREC.DBDir)
         If dt.Rows.Count > 0 Then
             jinchal = Trim(dt.Rows(0)("bsh_jinchal") & "")
             bsCode = Trim(dt.Rows(0)("bsh_bscode") & "")
@@ -125,7 +117,7 @@ Partial Public Class frmExchange
         End If
         dt.Dispose()
         dt = Nothing
-        cmbOJinchal.Text = jinchal & " " & cspModCommon.modCommon.jinchalMyungSeek(jinchal, Ymd, "")
+        cmbOJinchal.Text = jinchal & " " & pelnodexModCommon.modCommon.jinchalMyungSeek(jinchal, Ymd, "")
         If Trim(bsCode) <> "" Then
             ' A bed code is 3 characters of ward, 4 of room and 2 of bed, so "ABC1234XY" shows as
             ' "ABC/1234/XY".
@@ -149,8 +141,8 @@ Partial Public Class frmExchange
                 ' Defaults to 7 days when Setup103 is not numeric and is capped at 31. With 7, a
                 ' range starting on the 10th ends on the 16th.
                 stayDays = 7
-                If IsNumeric(cspModCommon.modCommon.WSREC.Setup103) Then
-                    stayDays = CInt(cspModCommon.modCommon.WSREC.Setup103)
+                If IsNumeric(pelnodexModCommon.modCommon.WSREC.Setup103) Then
+                    stayDays = CInt(pelnodexModCommon.modCommon.WSREC.Setup103)
                     If stayDays > 31 Then
                         stayDays = 31
                     End If
@@ -178,7 +170,7 @@ Partial Public Class frmExchange
         End If
         ' The date part is today. inTime is HHmm, so "0930" becomes 09:30.
         dtpTime.Value = CDate(Format(DateTime.Now, "yyyy-MM-dd") & " " & Format(Val(inTime), "00:00"))
-        cmbJinchal.Text = Jinchal & " " & cspModCommon.modCommon.jinchalMyungSeek(Jinchal, Ymd, "")
+        cmbJinchal.Text = Jinchal & " " & pelnodexModCommon.modCommon.jinchalMyungSeek(Jinchal, Ymd, "")
         txtDong.Text = Strings.Left(bsCode, 3)
         txtSil.Text = Mid(bsCode, 4, 4)
         txtBed.Text = Mid(bsCode, 8, 2)
@@ -189,8 +181,8 @@ Partial Public Class frmExchange
                 endYmd = Trim(Teymd)
             Else
                 stayDays = 7
-                If IsNumeric(cspModCommon.modCommon.WSREC.Setup103) Then
-                    stayDays = CInt(cspModCommon.modCommon.WSREC.Setup103)
+                If IsNumeric(pelnodexModCommon.modCommon.WSREC.Setup103) Then
+                    stayDays = CInt(pelnodexModCommon.modCommon.WSREC.Setup103)
                     If stayDays > 31 Then
                         stayDays = 31
                     End If
@@ -210,7 +202,7 @@ Partial Public Class frmExchange
         cmbJinchal.Tag = saup
         ' The reason group needs type "07", kSetup10 "M" and kSetup4 not "Y". When kSetup4 is "Y",
         ' the deferral checkbox applies instead, so the two never show together.
-        If Trim(yuhyung) = "07" AndAlso (UCase(cspModCommon.modCommon.WKSREC(CInt(saup)).kSetup10) = "M" And UCase(cspModCommon.modCommon.WKSREC(CInt(saup)).kSetup4) <> "Y") Then
+        If Trim(yuhyung) = "07" AndAlso (UCase(pelnodexModCommon.modCommon.WKSREC(CInt(saup)).kSetup10) = "M" And UCase(pelnodexModCommon.modCommon.WKSREC(CInt(saup)).kSetup4) <> "Y") Then
             grpBedReason.Visible = True
             txtReason.Enabled = False
             txtReason.Text = ""
@@ -238,7 +230,7 @@ Partial Public Class frmExchange
     End Sub
 
     Private Sub deferBedVisible(Saup As String, bsCode As String, Ymd As String)
-        If UCase(cspModCommon.modCommon.WKSREC(CInt(Saup)).kSetup4) = "Y" AndAlso deferBedSeek(Strings.Left(bsCode, 3), Mid(bsCode, 4, 4), Ymd) Then
+        If UCase(pelnodexModCommon.modCommon.WKSREC(CInt(Saup)).kSetup4) = "Y" AndAlso deferBedSeek(Strings.Left(bsCode, 3), Mid(bsCode, 4, 4), Ymd) Then
             chkNotDeferBed.Visible = True
         End If
     End Sub

@@ -43,7 +43,7 @@ Partial Public Class frmStayingOver
         nsolR.Saup = Trim(tmpDt.Rows(0)("ch_saup") & "")
         nsolR.Suname = Trim(tmpDt.Rows(0)("it_suname") & "")
         nsolR.Sex = Trim(tmpDt.Rows(0)("it_sex") & "")
-        nsolR.Age = myVal(Left(AgeCalculate(SelectedStay.Symd, tmpBirth), 3))
+        nsolR.Age = myVal(Microsoft.VisualBasic.Left(AgeCalculate(SelectedStay.Symd, tmpBirth), 3))
         nsolR.Kwamok = Trim(tmpDt.Rows(0)("ch_kwamok") & "")
         Dim tmpBsCode As String
         tmpBsCode = bshJinchalSeek(myCon, nsolR.Chart, nsolR.AdmissionDate, nsolR.Symd, nsolR.bsCode)

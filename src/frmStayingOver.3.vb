@@ -2,8 +2,8 @@ Option Strict Off
 Option Explicit On
 
 Imports fentaDex.ModExchange
-Imports cspModCommon.modCommon
-Imports cspVarSetup.clsVarSetup
+Imports pelnodexModCommon.modCommon
+Imports pelnodexVarSetup.clsVarSetup
 
 Partial Public Class frmStayingOver
     Inherits DevComponents.DotNetBar.OfficeForm
@@ -83,7 +83,7 @@ Partial Public Class frmStayingOver
         pictureBoxReset(picObj)
         Dim imageFile As String = BasePath & "\tmp\" & signName & ".jpg"
         If Dir(imageFile) <> "" Then Kill(imageFile)
-        DllReflection("cspEMRAuth.dll", "clsEMRAuth").EMRSignRequest(imageFile, BasePath)
+        DllReflection("pelnodexEMRAuth.dll", "clsEMRAuth").EMRSignRequest(imageFile, BasePath)
         If Trim(imageFile) = "" Or Dir(imageFile) = "" Then
             signRequest = False
         Else
@@ -314,8 +314,8 @@ Partial Public Class frmStayingOver
             sendStr &= "외박을 신청하셨습니다."
         End If
         sendStr &= vbCrLf & vbCrLf & "기간 : " & Format(Val(nsolR.Symd), "0000년 00월 00일") & " "
-        sendStr &= Format(Val(Left(nsolR.sTime, 2)), "00시 ") & Format(Val(Mid(nsolR.sTime, 3, 2)), "00분") & "부터 "
-        sendStr &= Format(Val(nsolR.Eymd), "0000년 00월 00일") & " " & Format(Val(Left(nsolR.eTime, 2)), "00시 ")
+        sendStr &= Format(Val(Microsoft.VisualBasic.Left(nsolR.sTime, 2)), "00시 ") & Format(Val(Mid(nsolR.sTime, 3, 2)), "00분") & "부터 "
+        sendStr &= Format(Val(nsolR.Eymd), "0000년 00월 00일") & " " & Format(Val(Microsoft.VisualBasic.Left(nsolR.eTime, 2)), "00시 ")
         sendStr &= Format(Val(Mid(nsolR.eTime, 3, 2)), "00분") & "까지 "
 
         sqlStr = " SELECT * FROM computer "
@@ -390,7 +390,7 @@ Partial Public Class frmStayingOver
         ' Walks one day at a time from Symd up to, but not including, Eymd. The monthly jrYYYYMM
         ' table is created only when the month changes.
         Do While Trim(tYmd) < Trim(Eymd)
-            jrYyyy = "jr" & Left(tYmd, 6)
+            jrYyyy = "jr" & Microsoft.VisualBasic.Left(tYmd, 6)
             If Trim(recYyyy) <> Trim(jrYyyy) Then
                 TableCreate(myCon, jrTable, jrDir, jrYyyy)
                 recYyyy = Trim(jrYyyy)

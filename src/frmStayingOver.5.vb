@@ -1,8 +1,8 @@
 Imports System.Data.SqlClient
-Imports cspModCommon
-Imports cspModels.orders.MedicationOrder
-Imports cspModels.orders
-Imports cspModels
+Imports pelnodexModCommon
+Imports pelnodexModels.orders.MedicationOrder
+Imports pelnodexModels.orders
+Imports pelnodexModels
 
 Partial Public Class frmStayingOver
     Inherits DevComponents.DotNetBar.OfficeForm

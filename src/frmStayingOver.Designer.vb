@@ -1,5 +1,21 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class frmStayingOver
     Inherits DevComponents.DotNetBar.OfficeForm
+
+    'Form은 Dispose를 재정의하여 구성 요소 목록을 정리합니다.
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows Form 디자이너에 필요합니다.
+    Private components As System.ComponentModel.IContainer
 
     '참고: 다음 프로시저는 Windows Form 디자이너에 필요합니다.
     '수정하려면 Windows Form 디자이너를 사용하십시오.  
@@ -2142,5 +2158,42 @@ Partial Class frmStayingOver
         Me.ResumeLayout(False)
 
     End Sub
+
+    Friend WithEvents StyleManager1 As DevComponents.DotNetBar.StyleManager
+    Friend WithEvents Flyout1 As DevComponents.DotNetBar.Controls.Flyout
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txt_bySill As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txt_suName As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txt_age As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents PanelEx3 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents LabelX17 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents PanelEx4 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents btn_GuardSign_Reset As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btn_GuardSign As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btn_PatSign_Reset As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btn_PatSign As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents LabelX16 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX13 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX12 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents chk_Goout As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents txt_StayingsuName As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents btn_ChargeSign_Reset As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
+    Friend WithEvents PanelEx2 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents btn_mExit As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btn_mDelete As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btn_mSave As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
 
 End Class

@@ -1,7 +1,7 @@
-Imports cspModCommon
-Imports cspModCommon.StringToShortDateStringExtensions
-Imports cspModComSpread
-Imports cspVarSetup
+Imports pelnodexModCommon
+Imports pelnodexModCommon.StringToShortDateStringExtensions
+Imports pelnodexModComSpread
+Imports pelnodexVarSetup
 Imports FarPoint.Win.Spread
 
 Partial Public Class frmStayingOver
@@ -58,6 +58,10 @@ Partial Public Class frmStayingOver
     ''' 입원이력 기본자료
     ''' </summary>
     Private SelectedStay As stayOverListRecord
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
     ''' <summary>
     ''' 외출,외박 조회
     ''' </summary>

@@ -24,7 +24,7 @@ Partial Public Class frmTransfer
         ' Both grids start with zero rows; rows are added only when data is loaded.
         sprList1.Sheets(0).RowCount = 0
         ' Runs after the grids and controls exist, since the whole form is passed in.
-        Call cspModComSpread.modComSpread.SpreadSetCursor(Me)
+        Call pelnodexModComSpread.modComSpread.SpreadSetCursor(Me)
 
     End Sub
 

@@ -86,7 +86,7 @@ Partial Public Class frmTransfer
                     .Sex = modCommon.sexSeek(.Jumin)
                     ' Only the first three characters of the NaiGaesan result are taken as the
                     ' numeric age.
-                    .Nai = Val(Left(NaiGaesan(.Ymd, .Jumin), 3))
+                    .Nai = Val(Microsoft.VisualBasic.Left(NaiGaesan(.Ymd, .Jumin), 3))
                 End With
 
             End If

@@ -5,15 +5,6 @@ Partial Public Class frmTransfer
     Inherits DevComponents.DotNetBar.OfficeForm
 
     ''' <summary>
-    ''' Escapes a value for use inside a single-quoted SQL literal; Nothing becomes an empty string,
-    ''' so callers never have to check for null first.
-    ''' </summary>
-    Private Shared Function SqlText(value As String) As String
-        If value Is Nothing Then Return ""
-        Return MySqlHelper.EscapeString(value)
-    End Function
-
-    ''' <summary>
     ''' Announces a moved note to the receiving clinic's computers; RequestCall False writes a
     ''' cancellation message instead of the request text.
     ''' </summary>

@@ -80,7 +80,7 @@ Partial Public Class frmTransfer
     ''' Friend fields are visible across the whole assembly, so other code there can set these
     ''' values before the form is shown.
     ''' </summary>
-    Friend UserRecord As cspVarSetup.clsVarSetup.userRecord
+    Friend UserRecord As pelnodexVarSetup.clsVarSetup.userRecord
     Friend TRANSFERINDEX As Boolean
     Friend PJinchal As String
     Friend EMRSIGN As Integer

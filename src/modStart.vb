@@ -12,7 +12,8 @@ Module modStart
 
     Private Const Usage As String =
         "fentaDex <form> [arguments]" & vbLf &
-        "  frmLicenseExchange <kind> <licence no> [baseKind] [yyyyMMdd] [hanbang Y/N]"
+        "  frmLicenseExchange <kind> <licence no> [baseKind] [yyyyMMdd] [hanbang Y/N]" & vbLf &
+        "  frmChangeOrderDay <chart> <admission yyyyMMdd>"
 
     Public Sub Main(ByVal args() As String)
         Dim frm As Form
@@ -106,8 +107,29 @@ Module modStart
                 frm.Hanbang = (UCase(a(5)) = "Y")
                 frm.licenseLoad(a(1), a(2))
                 Return frm
+            Case "frmChangeOrderDay"
+                Dim frm As New frmChangeOrderDay
+                frm.Environment_Setting()
+                If Not FillHeader(frm, a(1), a(2)) Then Return Nothing
+                frm.mUsrR = SignedInUser
+                Return frm
         End Select
         Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Fills the header controls a caller had to fill (chart, admission date, name, age, room) from it of the
+    ''' admission; False when it has no such row.
+    ''' </summary>
+    Private Function FillHeader(ByVal frm As Form, ByVal Chart As String, ByVal Ibymd As String) As Boolean
+        Dim itR As modExchange.itRecord
+        If Not modExchange.itReadFromChart(itR, Chart, Ibymd) Then Return False
+        frm.Controls.Find("txt_chart", True)(0).Text = itR.Chart
+        frm.Controls.Find("dt_ibYmd", True)(0).Text = Dtrim(itR.AdmissionDate)
+        frm.Controls.Find("txt_suName", True)(0).Text = itR.Suname
+        frm.Controls.Find("txt_age", True)(0).Text = itR.Age
+        frm.Controls.Find("txt_bySill", True)(0).Text = pelnodexModCommon.clsIt.GetBsCodeStr(itR.bsCode)
+        Return True
     End Function
 
 End Module

@@ -69,3 +69,14 @@ Public Class MessageBoxes
         timer.Dispose()
     End Sub
 End Class
+
+Public Module ControlEvents
+
+    ''' <summary>
+    ''' Raises a control's event as the user's action would, through its protected On... method.
+    ''' </summary>
+    Public Sub Raise(ByVal target As Control, ByVal onMethod As String, Optional ByVal e As EventArgs = Nothing)
+        target.GetType().GetMethod(onMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {If(e, EventArgs.Empty)})
+    End Sub
+
+End Module

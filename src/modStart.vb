@@ -13,7 +13,8 @@ Module modStart
     Private Const Usage As String =
         "fentaDex <form> [arguments]" & vbLf &
         "  frmLicenseExchange <kind> <licence no> [baseKind] [yyyyMMdd] [hanbang Y/N]" & vbLf &
-        "  frmChangeOrderDay <chart> <admission yyyyMMdd>"
+        "  frmChangeOrderDay <chart> <admission yyyyMMdd>" & vbLf &
+        "  frmStayingOverList"
 
     Public Sub Main(ByVal args() As String)
         Dim frm As Form
@@ -112,6 +113,11 @@ Module modStart
                 frm.Environment_Setting()
                 If Not FillHeader(frm, a(1), a(2)) Then Return Nothing
                 frm.mUsrR = SignedInUser
+                Return frm
+            Case "frmStayingOverList"
+                Dim frm As New frmStayingOverList
+                frm.ExUsrR = SignedInUser
+                frm.Environment_Setting()
                 Return frm
         End Select
         Return Nothing

@@ -36,11 +36,13 @@ End Module
 
 ''' <summary>
 ''' Answers the message boxes that a job shows, in order, and keeps their texts; unanswered ones get OK/Yes.
+''' A print or file dialog is accepted, a file dialog with FileName typed in.
 ''' </summary>
 Public Class MessageBoxes
     Implements IDisposable
 
     Public ReadOnly Texts As New List(Of String)
+    Public FileName As String
     Private ReadOnly answers As Queue(Of DialogResult)
     Private WithEvents timer As New Timer With {.Interval = 30}
 
@@ -54,6 +56,11 @@ Public Class MessageBoxes
             If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
                 Texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                 f.DialogResult = If(answers.Count > 0, answers.Dequeue(), DialogResult.Yes)
+            ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible AndAlso f.AcceptButton IsNot Nothing Then
+                For Each box In f.Controls.OfType(Of ComboBox)().Where(Function(c) FileName IsNot Nothing AndAlso Not c.Text.Contains("(*."))
+                    box.Text = FileName
+                Next
+                f.AcceptButton.PerformClick()
             End If
         Next
     End Sub
@@ -78,5 +85,29 @@ Public Module ControlEvents
     Public Sub Raise(ByVal target As Control, ByVal onMethod As String, Optional ByVal e As EventArgs = Nothing)
         target.GetType().GetMethod(onMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {If(e, EventArgs.Empty)})
     End Sub
+
+End Module
+
+Public Module Printed
+
+    ''' <summary>
+    ''' The text of the first PDF that the CUPS-PDF printer writes after since (waits up to 30 s; "" when none).
+    ''' </summary>
+    Public Function PdfText(ByVal since As Date) As String
+        Dim dirs = {"/root/PDF", "/var/spool/cups-pdf/ANONYMOUS", IO.Path.Combine(Environment.GetEnvironmentVariable("HOME") & "", "PDF")}
+        For i As Integer = 1 To 60
+            Dim pdf = dirs.Where(AddressOf IO.Directory.Exists).SelectMany(Function(d) IO.Directory.GetFiles(d, "*.pdf")).
+                Where(Function(f) IO.File.GetLastWriteTime(f) >= since).FirstOrDefault()
+            If pdf IsNot Nothing Then
+                Threading.Thread.Sleep(1000)
+                Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Dim text = p.StandardOutput.ReadToEnd()
+                p.WaitForExit()
+                Return text
+            End If
+            Threading.Thread.Sleep(500)
+        Next
+        Return ""
+    End Function
 
 End Module

@@ -22,6 +22,8 @@ Namespace pelnodexDrawPrint
 
         Private g As Graphics
         Private area As RectangleF
+        ' Drawing units per inch of g: 100 on a printer page (GraphicsUnit.Display), BmpDpi on a bitmap.
+        Private unitsPerInch As Single = 100
         Private cols As Integer = 100
         Private rows As Integer = 150
         Private curFont As New System.Drawing.Font(FontFamily.GenericSansSerif, 10, FontStyle.Regular, GraphicsUnit.Point)
@@ -43,6 +45,8 @@ Namespace pelnodexDrawPrint
             ' sheet's edge.
             Dim page As Rectangle = e.PageBounds
             area = New RectangleF(offX - e.PageSettings.HardMarginX, offY - e.PageSettings.HardMarginY, page.Width, page.Height)
+            g.PageUnit = GraphicsUnit.Display
+            unitsPerInch = 100
             SetQuality()
         End Sub
 
@@ -86,10 +90,15 @@ Namespace pelnodexDrawPrint
         ''' Writes text (Nothing writes nothing) in the cells rowTop..rowBottom × colLeft..colRight, vertically centred,
         ''' aligned "L" left, "C" centre or "R" right, on one line per line of text, cut at the cells' edge.
         ''' </summary>
+        ''' <remarks>
+        ''' The text is filled as glyph outlines rather than drawn with DrawString: Mono's printer Graphics places
+        ''' DrawString text at 100/72 of its position (outside the cells), while outlines land where they should.
+        ''' </remarks>
         Public Sub myCelText_ForVB(ByVal text As String, ByVal rowTop As Single, ByVal rowBottom As Single, ByVal colLeft As Single, ByVal colRight As Single, ByVal align As String)
             If String.IsNullOrEmpty(text) Then Return
             Dim target As Graphics = Canvas()
             If target Is Nothing Then Return
+            Dim r As RectangleF = Cells(rowTop, rowBottom, colLeft, colRight)
             Using fmt As New StringFormat(StringFormatFlags.NoWrap)
                 Select Case UCase(Trim(align))
                     Case "C" : fmt.Alignment = StringAlignment.Center
@@ -97,8 +106,14 @@ Namespace pelnodexDrawPrint
                     Case Else : fmt.Alignment = StringAlignment.Near
                 End Select
                 fmt.LineAlignment = StringAlignment.Center
-                fmt.Trimming = StringTrimming.None
-                target.DrawString(text, curFont, Brushes.Black, Cells(rowTop, rowBottom, colLeft, colRight), fmt)
+                Using outline As New Drawing2D.GraphicsPath
+                    ' The em size in drawing units: points are 1/72 inch.
+                    outline.AddString(text, curFont.FontFamily, CInt(curFont.Style), curFont.SizeInPoints / 72 * unitsPerInch, r, fmt)
+                    Dim state As Drawing2D.GraphicsState = target.Save()
+                    target.IntersectClip(r)
+                    target.FillPath(Brushes.Black, outline)
+                    target.Restore(state)
+                End Using
             End Using
         End Sub
 
@@ -150,6 +165,7 @@ Namespace pelnodexDrawPrint
             g = Graphics.FromImage(bmpPage)
             g.Clear(Color.White)
             area = New RectangleF(0, 0, w, h)
+            unitsPerInch = BmpDpi
             bmpTaken = False
             SetQuality()
         End Sub

@@ -32,8 +32,12 @@ Namespace Global.FarPoint.Win.Spread
     End Class
 
     Friend NotInheritable Class SheetPrinter
-        ' Screen pixels to hundredths of an inch.
-        Private Const PxToPage As Single = 100.0F / 96.0F
+        ' Pages are drawn in points (GraphicsUnit.Point, which Mono's printing honours for text and lines alike):
+        ' screen pixels and hundredths of an inch to points.
+        Private Const PxToPage As Single = 72.0F / 96.0F
+        Private Const HundredthsToPage As Single = 0.72F
+        ' Space between the page header and the grid, in points.
+        Private Const HeaderGap As Single = 8
         Private Const RowHeaderWidthPx As Single = 40
 
         Private Enum RunKind
@@ -296,7 +300,7 @@ Namespace Global.FarPoint.Win.Spread
             For c = 0 To _sheet.ColumnCount - 1
                 If _sheet.Columns(c).Visible Then _columns.Add(c)
             Next
-            _headerHeight = DrawHeader(g, area, False)
+            _headerHeight = DrawHeader(g, area, False) + HeaderGap
             Dim width = GridWidth()
             _scale = If(_info.UseSmartPrint AndAlso width > area.Width AndAlso width > 0, area.Width / width, 1.0F)
             Dim room = Math.Max(1.0F, (area.Height - _headerHeight) / _scale - HeaderRowHeight())
@@ -317,13 +321,10 @@ Namespace Global.FarPoint.Win.Spread
 
         Private Sub PrintPage(sender As Object, e As PrintPageEventArgs)
             Dim g = e.Graphics
-            g.PageUnit = GraphicsUnit.Display
-            g.TranslateTransform(-e.PageSettings.HardMarginX, -e.PageSettings.HardMarginY)
-            ' The margins, kept inside what the printer can reach.
-            Dim hx = e.PageSettings.HardMarginX, hy = e.PageSettings.HardMarginY
+            g.PageUnit = GraphicsUnit.Point
+            g.TranslateTransform(-e.PageSettings.HardMarginX * HundredthsToPage, -e.PageSettings.HardMarginY * HundredthsToPage)
             Dim m = e.MarginBounds
-            Dim left = Math.Max(m.Left, hx), top = Math.Max(m.Top, hy)
-            Dim area = RectangleF.FromLTRB(left, top, Math.Min(m.Right, e.PageBounds.Width - hx), Math.Min(m.Bottom, e.PageBounds.Height - hy))
+            Dim area As New RectangleF(m.Left * HundredthsToPage, m.Top * HundredthsToPage, m.Width * HundredthsToPage, m.Height * HundredthsToPage)
             If _pages Is Nothing Then Paginate(g, area)
 
             DrawHeader(g, area, True)

@@ -1,0 +1,88 @@
+Imports fentaDex
+Imports NPOI.SS.UserModel
+Imports Xunit
+
+Public Class frmStayingOverListTests
+
+    Private Function Open(fromYmd As String, toYmd As String) As frmStayingOverList
+        TestDb.Fresh()
+        Dim frm = CType(modStart.PrepareForm({"frmStayingOverList"}), frmStayingOverList)
+        frm.Show()
+        frm.dt_sYmd.Text = fromYmd
+        frm.dt_eYmd.Text = toYmd
+        Return frm
+    End Function
+
+    Private Function Charts(frm As frmStayingOverList) As String
+        With frm.spr_StayingOver.ActiveSheet
+            Return String.Join(",", Enumerable.Range(0, .RowCount).Select(Function(r) .Cells(r, .Columns("차트번호").Index).Value))
+        End With
+    End Function
+
+    <Fact>
+    Public Sub Search_lists_the_leaves_of_the_period()
+        Using frm = Open("2026-12-01", "2026-12-15")
+            frm.btn_mSearch.PerformClick()
+            Assert.Equal("10002,12345,10001,10002", Charts(frm))
+            With frm.spr_StayingOver.ActiveSheet
+                Assert.Equal("외박", .Cells(3, .Columns("외출외박").Index).Value)
+                Assert.Equal("...", .Cells(3, .Columns("상태").Index).Value)
+                Assert.Equal("귀원", .Cells(1, .Columns("상태").Index).Value)
+                Assert.Equal("27:30", .Cells(1, .Columns("소요시간").Index).Value)
+                Assert.Equal("102/0201/01", .Cells(1, .Columns("병실").Index).Value)
+            End With
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData("2026-12-06", "2026-12-12", "", "", "", "12345,10001")>
+    <InlineData("2026-12-01", "2026-12-15", "외출", "", "", "10002,10001")>
+    <InlineData("2026-12-01", "2026-12-15", "외박", "", "", "12345,10002")>
+    <InlineData("2026-12-01", "2026-12-15", "", "02", "", "10002,10002")>
+    <InlineData("2026-12-01", "2026-12-15", "", "", "05 의급", "")>
+    Public Sub Search_filters(fromYmd As String, toYmd As String, kind As String, doctor As String, yuhyung As String, expected As String)
+        Using frm = Open(fromYmd, toYmd)
+            frm.rb_sort2.Checked = (kind = "외출")
+            frm.rb_sort3.Checked = (kind = "외박")
+            If doctor <> "" Then frm.cmbJinchal.SelectedValue = doctor
+            If yuhyung <> "" Then frm.cmbYuhyung.Text = yuhyung
+            frm.btn_mSearch.PerformClick()
+            Assert.Equal(expected, Charts(frm))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Print_sends_the_list_with_its_header_to_the_printer()
+        Using frm = Open("2026-12-01", "2026-12-15"), boxes As New MessageBoxes()
+            frm.rb_sort3.Checked = True
+            frm.btn_mSearch.PerformClick()
+            Dim since = Now.AddSeconds(-1)
+            frm.btn_mPrint.PerformClick()
+            Dim text = Printed.PdfText(since)
+            Assert.Contains("외출/외박 리스트", text)
+            Assert.Contains("외출/외박구분 : 외박", text)
+            Assert.Contains("2026년 12월 01일 ~ 2026년 12월 15일", text)
+            Assert.Contains("Page: 1/1", text)
+            Assert.Contains("12345", text)
+            Assert.Contains("박민호", text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Excel_saves_the_rows_to_the_chosen_file()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "stayoverlist-test.xls")
+        IO.File.Delete(file)
+        Using frm = Open("2026-12-01", "2026-12-15"), boxes As New MessageBoxes() With {.FileName = file}
+            frm.btn_mSearch.PerformClick()
+            frm.btn_mExcel.PerformClick()
+        End Using
+        Using stream = IO.File.OpenRead(file)
+            Dim sheet = WorkbookFactory.Create(stream).GetSheetAt(0)
+            Assert.Equal("차트번호", sheet.GetRow(0).GetCell(0).StringCellValue)
+            Assert.Equal("12345", sheet.GetRow(2).GetCell(0).ToString())
+            Assert.Equal("박민호", sheet.GetRow(2).GetCell(1).ToString())
+            Assert.Equal(4, sheet.LastRowNum)
+        End Using
+    End Sub
+
+End Class

@@ -136,14 +136,14 @@ Namespace pelnodexModCommon
         End Function
 
         ''' <summary>
-        ''' "M" or "F" from the 7th digit of the resident number ("" when missing).
+        ''' "남" or "여" from the 7th digit of the resident number, as it_sex holds it ("" when missing).
         ''' </summary>
         Public Function sexSeek(ByVal jumin As String) As String
             Dim s As String = DigitsOf(jumin)
             If s.Length < 7 Then Return ""
             Select Case s(6)
-                Case "1"c, "3"c, "5"c, "7"c, "9"c : Return "M"
-                Case Else : Return "F"
+                Case "1"c, "3"c, "5"c, "7"c, "9"c : Return "남"
+                Case Else : Return "여"
             End Select
         End Function
 

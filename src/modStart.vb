@@ -12,7 +12,8 @@ Module modStart
 
     Private Const Usage As String =
         "fentaDex <form> [arguments]" & vbLf &
-        "  frmLicenseExchange <kind> <licence no> [baseKind] [yyyyMMdd] [hanbang Y/N]"
+        "  frmLicenseExchange <kind> <licence no> [baseKind] [yyyyMMdd] [hanbang Y/N]" & vbLf &
+        "  frmDischarge <chart> <admission yyyyMMdd> <flag 1 book/2 ward/3 complete> [today yyyyMMdd]"
 
     Public Sub Main(ByVal args() As String)
         Dim frm As Form
@@ -34,6 +35,7 @@ Module modStart
                 Console.WriteLine(If(.exChange, .docKind & " " & .docMeonheo, "취소"))
             End With
         End If
+        frm.Dispose()
     End Sub
 
     ''' <summary>
@@ -105,6 +107,25 @@ Module modStart
                 frm.Ymd = If(a(4) = "", Format(Now, "yyyyMMdd"), a(4))
                 frm.Hanbang = (UCase(a(5)) = "Y")
                 frm.licenseLoad(a(1), a(2))
+                Return frm
+            Case "frmDischarge"
+                Dim frm As New frmDischarge
+                Dim itR As itRecord
+                Dim bsCode As String = ""
+                frm.Flag = a(3)
+                frm.mUsrR = SignedInUser
+                If a(4) <> "" Then frm.CurrentDate = Date.ParseExact(a(4), "yyyyMMdd", Nothing)
+                frm.Environment_Setting()
+                If itReadFromChart(itR, a(1), a(2)) Then
+                    Dim jinchal As String = bshJinchalSeek(myCon, itR.Chart, itR.AdmissionDate, Format(frm.CurrentDate, "yyyyMMdd"), bsCode)
+                    frm.txt_chart.Text = itR.Chart
+                    frm.txt_suName.Text = itR.Suname
+                    frm.txt_age.Text = itR.Sex & "/" & itR.Age
+                    frm.dt_ibYmd.Value = Date.ParseExact(itR.AdmissionDate, "yyyyMMdd", Nothing)
+                    frm.dt_ibYmd.Tag = itR.IbTime
+                    frm.txt_bySill.Text = pelnodexModCommon.clsIt.GetBsCodeStr(bsCode)
+                    frm.com_Jinchal.SelectedValue = jinchal
+                End If
                 Return frm
         End Select
         Return Nothing

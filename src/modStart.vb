@@ -14,7 +14,8 @@ Module modStart
         "fentaDex <form> [arguments]" & vbLf &
         "  frmLicenseExchange <kind> <licence no> [baseKind] [yyyyMMdd] [hanbang Y/N]" & vbLf &
         "  frmChangeOrderDay <chart> <admission yyyyMMdd>" & vbLf &
-        "  frmStayingOverList"
+        "  frmStayingOverList" & vbLf &
+        "  frmDischarge <chart> <admission yyyyMMdd> <flag 1 book/2 ward/3 complete> [today yyyyMMdd]"
 
     Public Sub Main(ByVal args() As String)
         Dim frm As Form
@@ -36,6 +37,7 @@ Module modStart
                 Console.WriteLine(If(.exChange, .docKind & " " & .docMeonheo, "취소"))
             End With
         End If
+        frm.Dispose()
     End Sub
 
     ''' <summary>
@@ -111,7 +113,7 @@ Module modStart
             Case "frmChangeOrderDay"
                 Dim frm As New frmChangeOrderDay
                 frm.Environment_Setting()
-                If Not FillHeader(frm, a(1), a(2)) Then Return Nothing
+                If FillHeader(frm, a(1), a(2), Format(Now, "yyyyMMdd")) Is Nothing Then Return Nothing
                 frm.mUsrR = SignedInUser
                 Return frm
             Case "frmStayingOverList"
@@ -119,23 +121,34 @@ Module modStart
                 frm.ExUsrR = SignedInUser
                 frm.Environment_Setting()
                 Return frm
+            Case "frmDischarge"
+                Dim frm As New frmDischarge
+                frm.Flag = a(3)
+                frm.mUsrR = SignedInUser
+                If a(4) <> "" Then frm.CurrentDate = Date.ParseExact(a(4), "yyyyMMdd", Nothing)
+                frm.Environment_Setting()
+                Dim jinchal As String = FillHeader(frm, a(1), a(2), Format(frm.CurrentDate, "yyyyMMdd"))
+                If jinchal IsNot Nothing Then frm.com_Jinchal.SelectedValue = jinchal
+                Return frm
         End Select
         Return Nothing
     End Function
 
     ''' <summary>
-    ''' Fills the header controls a caller had to fill (chart, admission date, name, age, room) from it of the
-    ''' admission; False when it has no such row.
+    ''' Fills the header controls a caller had to fill (chart, admission date, name, sex/age, room on Ymd) from it and
+    ''' bsh of the admission, and returns the doctor in charge on Ymd; Nothing when it has no such row.
     ''' </summary>
-    Private Function FillHeader(ByVal frm As Form, ByVal Chart As String, ByVal Ibymd As String) As Boolean
+    Private Function FillHeader(ByVal frm As Form, ByVal Chart As String, ByVal Ibymd As String, ByVal Ymd As String) As String
         Dim itR As modExchange.itRecord
-        If Not modExchange.itReadFromChart(itR, Chart, Ibymd) Then Return False
+        Dim bsCode As String = ""
+        If Not modExchange.itReadFromChart(itR, Chart, Ibymd) Then Return Nothing
+        Dim jinchal As String = bshJinchalSeek(myCon, itR.Chart, itR.AdmissionDate, Ymd, bsCode)
         frm.Controls.Find("txt_chart", True)(0).Text = itR.Chart
         frm.Controls.Find("dt_ibYmd", True)(0).Text = Dtrim(itR.AdmissionDate)
         frm.Controls.Find("txt_suName", True)(0).Text = itR.Suname
-        frm.Controls.Find("txt_age", True)(0).Text = itR.Age
-        frm.Controls.Find("txt_bySill", True)(0).Text = pelnodexModCommon.clsIt.GetBsCodeStr(itR.bsCode)
-        Return True
+        frm.Controls.Find("txt_age", True)(0).Text = itR.Sex & "/" & itR.Age
+        frm.Controls.Find("txt_bySill", True)(0).Text = pelnodexModCommon.clsIt.GetBsCodeStr(bsCode)
+        Return jinchal
     End Function
 
 End Module

@@ -210,6 +210,88 @@ Partial Public Class frmSpecifyPeriod
         Return True
     End Function
 
+    ''' <summary>
+    ''' Registers a special period (ch_etc4 '3', ch_etc9 = the chosen category) from the chosen start,
+    ''' carrying over the open period prevChRead finds, with its ichlog row; then closes.
+    ''' </summary>
+    Private Function specifyPeriodInsert() As Boolean
+        Dim chR As New modExchange.chRecord
+
+        If prevChRead(Format(dt_sYmd.Value, "yyyyMMdd"), chR) = False Then Return False
+        If specifyPeriodRead(chR) = False Then Return False
+
+        With chR
+            .Kwamok = com_Kwamok.SelectedValue & ""
+            If Val(.Kwamok) < 1 Or Val(.Kwamok) > 99 Then
+                MsgBox("과목을 선택하세요.!!", MsgBoxStyle.Information, "예 제 상 사 (주)")
+                Return False
+            End If
+            If Trim(.Etc9) = "" Then
+                MsgBox("특정구분을 선택하세요.!!", MsgBoxStyle.Information, "예 제 상 사 (주)")
+                Return False
+            End If
+
+            .Etc4 = "3"
+            .Etc5 = "0"
+            .simChk = "0"
+            .TeTime = ""
+            .Etc1 = 0
+            .Sang = 0
+            .bonKumak = 0
+            .inUser = pelnodexModCommon.modCommon.USERNAME
+
+            modExchange.chTableInsert(chR)
+            .Auto = modExchange.ichAutoSeek(.itAuto, .Chart, .AdmissionDate)
+            modExchange.chLogTableInsert(chR, "특정기간등록", CurrentUser.ID)
+        End With
+        Close()
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Writes the chosen end and category onto the special period firstSetting found (chAuto), with
+    ''' its ichlog row; then closes.
+    ''' </summary>
+    Private Function specifyPeriodUpdate() As Boolean
+        Dim chR As New modExchange.chRecord
+
+        If modExchange.chReadFromAuto(chR, chAuto) = False Then Return False
+        If specifyPeriodRead(chR) = False Then Return False
+
+        Using cmd As New MySql.Data.MySqlClient.MySqlCommand("UPDATE ich SET ch_endymd = @endymd, ch_gubun = @gubun, ch_etc9 = @etc9, ch_update = DATE_FORMAT(now(),'%Y%m%d%H%i%s'), ch_upuser = @upuser WHERE ch_auto = @auto", pelnodexModCommon.modCommon.myCon)
+            cmd.Parameters.AddWithValue("@endymd", chR.Endymd)
+            cmd.Parameters.AddWithValue("@gubun", chR.Gubun)
+            cmd.Parameters.AddWithValue("@etc9", chR.Etc9)
+            cmd.Parameters.AddWithValue("@upuser", pelnodexModCommon.modCommon.USERNAME)
+            cmd.Parameters.AddWithValue("@auto", chAuto)
+            cmd.ExecuteNonQuery()
+        End Using
+
+        modExchange.chReadFromAuto(chR, chAuto)
+        modExchange.chLogTableInsert(chR, "특정기간변경", CurrentUser.ID)
+        Close()
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Takes the period and category from the form: an end year of 9000 or later is stored as empty
+    ''' (open, ch_gubun '0'; else '1'). False after a message when the start is after the end.
+    ''' </summary>
+    Private Function specifyPeriodRead(ByRef chR As modExchange.chRecord) As Boolean
+        With chR
+            .Startymd = Format(dt_sYmd.Value, "yyyyMMdd")
+            .Endymd = Format(dt_eYmd.Value, "yyyyMMdd")
+            If Trim(.Startymd) > Trim(.Endymd) Then
+                MsgBox("시작일자가 종료일자 보다 큽니다.!!", MsgBoxStyle.Information, "예 제 상 사 (주)")
+                Return False
+            End If
+            If Strings.Left(.Endymd, 4) >= "9000" Then .Endymd = ""
+            .Gubun = IIf(.Endymd = "", "0", "1")
+            .Etc9 = com_SpecifyGubun.SelectedValue & ""
+        End With
+        Return True
+    End Function
+
     Private Sub btn_mSave_Click(sender As Object, e As EventArgs) Handles btn_mSave.Click
         ' Only specifyIndex "2" updates an existing period; every other value inserts a new one.
         Select Case specifyIndex

@@ -14,7 +14,9 @@ Module modStart
         "fentaDex <form> [arguments]" & vbLf &
         "  frmLicenseExchange <kind> <licence no> [baseKind] [yyyyMMdd] [hanbang Y/N]" & vbLf &
         "  frmChangeOrderDay <chart> <admission yyyyMMdd>" & vbLf &
-        "  frmStayingOverList"
+        "  frmStayingOverList" & vbLf &
+        "  frmCovidNatlSupport <chart> <admission yyyyMMdd> <yuhyung> [yyyyMMdd] [bscode]" & vbLf &
+        "  frmSpecifyPeriod <chart> <admission yyyyMMdd> <yuhyung> [yyyyMMdd] [bscode] [specifyIndex, 2 = update]"
 
     Public Sub Main(ByVal args() As String)
         Dim frm As Form
@@ -118,6 +120,18 @@ Module modStart
                 Dim frm As New frmStayingOverList
                 frm.ExUsrR = SignedInUser
                 frm.Environment_Setting()
+                Return frm
+            Case "frmCovidNatlSupport"
+                Dim frm As New frmCovidNatlSupport
+                frm.mUsrR = SignedInUser
+                If Not frm.firstSetting(a(1), a(2), a(3), If(a(4) = "", Format(Now, "yyyyMMdd"), a(4)), a(5)) Then Return Nothing
+                Return frm
+            Case "frmSpecifyPeriod"
+                Dim frm As New frmSpecifyPeriod
+                frm.CurrentUser = SignedInUser
+                frm.specifyIndex = a(6)
+                frm.Environment_Setting()
+                If Not frm.firstSetting(a(1), a(2), a(3), If(a(4) = "", Format(Now, "yyyyMMdd"), a(4)), a(5)) Then Return Nothing
                 Return frm
         End Select
         Return Nothing

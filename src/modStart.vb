@@ -15,7 +15,9 @@ Module modStart
         "  frmLicenseExchange <kind> <licence no> [baseKind] [yyyyMMdd] [hanbang Y/N]" & vbLf &
         "  frmChangeOrderDay <chart> <admission yyyyMMdd>" & vbLf &
         "  frmStayingOverList" & vbLf &
-        "  frmDischarge <chart> <admission yyyyMMdd> <flag 1 book/2 ward/3 complete> [today yyyyMMdd]"
+        "  frmDischarge <chart> <admission yyyyMMdd> <flag 1 book/2 ward/3 complete> [today yyyyMMdd]" & vbLf &
+        "  frmCovidNatlSupport <chart> <admission yyyyMMdd> <yuhyung> [yyyyMMdd] [bscode]" & vbLf &
+        "  frmSpecifyPeriod <chart> <admission yyyyMMdd> <yuhyung> [yyyyMMdd] [bscode] [specifyIndex, 2 = update]"
 
     Public Sub Main(ByVal args() As String)
         Dim frm As Form
@@ -129,6 +131,18 @@ Module modStart
                 frm.Environment_Setting()
                 Dim jinchal As String = FillHeader(frm, a(1), a(2), Format(frm.CurrentDate, "yyyyMMdd"))
                 If jinchal IsNot Nothing Then frm.com_Jinchal.SelectedValue = jinchal
+                Return frm
+            Case "frmCovidNatlSupport"
+                Dim frm As New frmCovidNatlSupport
+                frm.mUsrR = SignedInUser
+                If Not frm.firstSetting(a(1), a(2), a(3), If(a(4) = "", Format(Now, "yyyyMMdd"), a(4)), a(5)) Then Return Nothing
+                Return frm
+            Case "frmSpecifyPeriod"
+                Dim frm As New frmSpecifyPeriod
+                frm.CurrentUser = SignedInUser
+                frm.specifyIndex = a(6)
+                frm.Environment_Setting()
+                If Not frm.firstSetting(a(1), a(2), a(3), If(a(4) = "", Format(Now, "yyyyMMdd"), a(4)), a(5)) Then Return Nothing
                 Return frm
         End Select
         Return Nothing

@@ -240,3 +240,28 @@ VALUES
  ('1', '1', '10001', '04', '01', '20', '20261220', '1', '', '0900', 'doc01', '김영수', '4503121234567', '남', 81, '11001234', '51234567890', '김영수', '1', '01', '0', '0', '20261215090000', '0', ''),
  ('1', '1', '10002', '04', '02', '14', '20261214', '1', '', '0930', 'admin', '이순자', '5208072234567', '여', 74, '11005678', '52345678901', '김동수', '2', '02', '0', '0', '20261214093000', '0', ''),
  ('1', '1', '12345', '04', '03', '15', '20261215', '1', '', '1000', 'admin', '박민호', '6011251234567', '남', 66, '31009876', '53456789012', '박민호', '1', '03', '0', '0', '20261215100000', '0', '');
+
+-- ---------------------------------------------------------------------------------------------
+-- frmExchange: a discharged car-insurance stay (ch_yuhyung '07'): chart 10009 최지우, admitted
+-- 20261001 10:00, discharged 20261020 11:00, bed 101-0102-02 (room 101/0102 is a reduction-deferral
+-- room, bs_etc3 '1'), office 02, 2/3-bed reason 'W'. Opened on a date of the stay it shows the
+-- reason group "자동차보험 2,3인실 입원사유" (WKSREC(1).kSetup10 'M', kSetup4 not 'Y'), or with
+-- kSetup4 'Y' the box "감산유예병실 적용 안함".
+-- ---------------------------------------------------------------------------------------------
+INSERT INTO it (it_chart, it_ibymd, it_ibtime, it_saup, it_fymd, it_jinchal, it_chojae, it_gubun, it_suname, it_jumin,
+                it_teymd, it_tetime, it_bscode, it_tedaegi, it_username, it_etc2, it_etc7, it_etc8, it_sangkumak, it_dc, it_indate,
+                it_enctype, it_birthday, it_sex)
+VALUES ('10009', '20261001', '1000', '1', '20261001', '02', '1', '2', '최지우', '9103152234567',
+        '20261020', '1100', '101010202', '3', 'admin', '1', '0', '00', 0, '0', '20261001100000', '', '19910315', '여');
+
+INSERT INTO ich (ch_itauto, ch_chart, ch_ibymd, ch_saup, ch_yuhyung, ch_startymd, ch_endymd, ch_jabo, ch_kwamok, ch_gubun,
+                 ch_toyakilsu, ch_bonkumak, ch_dc, ch_indate, ch_inuser)
+SELECT it_auto, '10009', '20261001', '1', '07', '20261001', '20261020', '0', '02', '2', 0, 0, '0', '20261001100000', 'admin'
+  FROM it WHERE it_chart = '10009' AND it_ibymd = '20261001';
+
+INSERT INTO bsh (bsh_itauto, bsh_chart, bsh_ibymd, bsh_ymd, bsh_bscode, bsh_etc1, bsh_etc2, bsh_etc3, bsh_jinchal, bsh_time,
+                 bsh_sayu, bsh_dc, bsh_indate, bsh_inuser, bsh_insign, bsh_upsign, bsh_dcsign, bsh_gubun, bsh_fromjinchal,
+                 bsh_frombscode, bsh_status, bsh_reqsign, bsh_repsign)
+SELECT it_auto, '10009', '20261001', '20261001', '101010202', 'W', '', '0', '02', '1000', '입원', '0', '20261001100000', 'admin',
+       '0', '0', '0', '0', '', '', '0', '0', '0'
+  FROM it WHERE it_chart = '10009' AND it_ibymd = '20261001';

@@ -177,7 +177,7 @@ Partial Public Class frmExchange
             tSql = tSql & vbLf & " bsh_reqcert, bsh_repcert, bsh_etc6, bsh_etc7, bsh_etc8, bsh_etc9, bsh_etc10 ) "
             tSql = tSql & vbLf & " VALUES ( "
             tSql = tSql & vbLf & " NULL, " & tempBshR.itAuto & ", '" & MySqlHelper.EscapeString(tempBshR.Chart) & "', '" & tempBshR.AdmissionDate & "', '" & tempBshR.Ymd & "', '" & tempBshR.bsCode & "', '" & tempBshR.Etc1 & "', '" & MySqlHelper.EscapeString(tempBshR.Etc2) & "', '" & tempBshR.Etc3 & "', '" & tempBshR.Jinchal & "', '" & tempBshR.Time & "', "
-            tSql = tSql & vbLf & " '" & tempBshR.Sayu & "', '0', DATE_FORMAT(now(),'%Y%m%d%H%i%s'), '', '', '" & tempBshR.inUser & "', '', '', NULL, NULL, NULL, '', '', '', '', '', '" & tempBshR.Gubun & "', '" & tempBshR.fromJinchal & "', "
+            tSql = tSql & vbLf & " '" & SqlText(tempBshR.Sayu) & "', '0', DATE_FORMAT(now(),'%Y%m%d%H%i%s'), '', '', '" & tempBshR.inUser & "', '', '', NULL, NULL, NULL, '', '', '', '', '', '" & tempBshR.Gubun & "', '" & tempBshR.fromJinchal & "', "
             tSql = tSql & vbLf & " '" & tempBshR.fromBsCode & "', '" & tempBshR.Status & "', '', '', '', '', '', '', NULL, NULL, '', '', '', '', '', '', '' ) "
             My_EXECUTE(myCon, tSql, WSREC.DBDir)
 
@@ -232,7 +232,7 @@ Partial Public Class frmExchange
             tSql = tSql & vbLf & " bsh_bscode = '" & tempBshR.bsCode & "', "
             tSql = tSql & vbLf & " bsh_jinchal = '" & tempBshR.Jinchal & "', "
             tSql = tSql & vbLf & " bsh_time = '" & tempBshR.Time & "', "
-            tSql = tSql & vbLf & " bsh_sayu = '" & tempBshR.Sayu & "', "
+            tSql = tSql & vbLf & " bsh_sayu = '" & SqlText(tempBshR.Sayu) & "', "
             tSql = tSql & vbLf & " bsh_gubun = '" & tempBshR.Gubun & "', "
             If Trim(tempBshR.Jinchal) <> Trim(prevBshR.Jinchal) Then
                 tSql = tSql & vbLf & " bsh_fromjinchal = '" & tempBshR.fromJinchal & "', "
@@ -256,7 +256,7 @@ Partial Public Class frmExchange
             tStart = Format(dtpSymd.Value, "yyyyMMdd")
             tEnd = Format(dtpEymd.Value, "yyyyMMdd")
             If Not (Trim(prevBshR.Jinchal) = Trim(tempBshR.Jinchal) And Trim(prevBshR.bsCode) = Trim(tempBshR.bsCode)) Then
-                dataExchange(tStart, tEnd, prevBshR.Jinchal, tempBshR.Jinchal, prevBshR.bsCode, tempBshR.bsCode, chkPRNExchange.Checked)
+                dataExchange(tempBshR.Chart, tempBshR.AdmissionDate, tStart, tEnd, prevBshR.Jinchal, tempBshR.Jinchal, prevBshR.bsCode, tempBshR.bsCode, chkPRNExchange.Checked)
             End If
         End If
 

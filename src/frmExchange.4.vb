@@ -162,6 +162,14 @@ Partial Public Class frmExchange
 
         End Select
     End Sub
+    Private Sub txt_Sil_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtSil.KeyDown
+        Select Case e.KeyCode
+            Case Is = Keys.Return
+                txtBed.Focus()
+            Case Else
+
+        End Select
+    End Sub
     Private Sub dt_Ymd_Leave(sender As Object, e As EventArgs) Handles dtpYmd.Leave
         ' The period starts on the transfer date and ends one month later. AddMonths clamps month
         ' ends, so Jan 31 gives Feb 28 or 29.

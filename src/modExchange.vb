@@ -1390,6 +1390,71 @@ Module modExchange
     End Function
 
     ''' <summary>
+    ''' 옮겨놓은 경과기록 인계 of a transfer note: the office changes from bshR.fromJinchal to
+    ''' bshR.Jinchal, the bed stays.
+    ''' </summary>
+    Public Sub dataExchange(ByVal bshR As bshRecord, ByVal Symd As String, ByVal Eymd As String, ByVal PRN As Boolean)
+        dataExchange(bshR.Chart, bshR.AdmissionDate, Symd, Eymd, bshR.fromJinchal, bshR.Jinchal, bshR.bsCode, bshR.bsCode, PRN)
+    End Sub
+
+    ''' <summary>
+    ''' 옮겨놓은 경과기록 인계: the stay's records dated Symd..Eymd move to the new office and bed.
+    ''' Office: the order rows of the monthly jrYYYYMM tables in the old office's order database
+    ''' (jr_jinchal, jr_kwamok) and the rows of the chart's d-table (dd_jinchal). Bed: the leaves
+    ''' starting in the period (sol_bscode). With PRN the stay's orders still open on Symd end on
+    ''' Symd, as prnEnd ends them at a ward discharge.
+    ''' </summary>
+    Public Sub dataExchange(ByVal Chart As String, ByVal Ibymd As String, ByVal Symd As String, ByVal Eymd As String, ByVal fromJinchal As String, ByVal toJinchal As String, ByVal fromBsCode As String, ByVal toBsCode As String, ByVal PRN As Boolean)
+
+        Dim kwamok As String = doctorKwamokSeek(fromJinchal, Symd)
+        Dim jrDir As String = If(kwamok < "80", WSREC.JinryoDir, WSREC.MisDir) & DoctorSaupSeek3(fromJinchal, Symd)
+        Dim ddTable As String = DDTABLESeek(Chart, kwamok >= "80")
+        Dim month As Date = CDate(Format(Val(Symd), "0000-00-00"))
+
+        Using cmd As New MySqlCommand("", myCon)
+            cmd.Parameters.AddWithValue("@chart", Chart)
+            cmd.Parameters.AddWithValue("@ibymd", Ibymd)
+            cmd.Parameters.AddWithValue("@symd", Symd)
+            cmd.Parameters.AddWithValue("@eymd", Eymd)
+            cmd.Parameters.AddWithValue("@from", Trim(fromJinchal))
+            cmd.Parameters.AddWithValue("@to", Trim(toJinchal))
+            cmd.Parameters.AddWithValue("@kwamok", doctorKwamokSeek(toJinchal, Symd))
+            cmd.Parameters.AddWithValue("@frombs", Trim(fromBsCode))
+            cmd.Parameters.AddWithValue("@tobs", Trim(toBsCode))
+            cmd.Parameters.AddWithValue("@user", USERNAME)
+
+            If Trim(fromJinchal) <> Trim(toJinchal) And Trim(toJinchal) <> "" Then
+                Do While Format(month, "yyyyMM") <= Left(Eymd, 6)
+                    If TableExist(myCon, "", jrDir, "jr" & Format(month, "yyyyMM"), False) Then
+                        cmd.CommandText = "UPDATE `" & jrDir & "`.`jr" & Format(month, "yyyyMM") & "` SET jr_jinchal = @to, jr_kwamok = @kwamok " &
+                            "WHERE jr_chart = @chart AND jr_ymd >= @symd AND jr_ymd <= @eymd AND jr_jinchal = @from"
+                        cmd.ExecuteNonQuery()
+                    End If
+                    month = month.AddMonths(1)
+                Loop
+                If TableExist(myCon, "", WSREC.DBDir, ddTable, False) Then
+                    cmd.CommandText = "UPDATE `" & WSREC.DBDir & "`.`" & ddTable & "` SET dd_jinchal = @to " &
+                        "WHERE dd_chart = @chart AND dd_ymd >= @symd AND dd_ymd <= @eymd AND dd_jinchal = @from"
+                    cmd.ExecuteNonQuery()
+                End If
+            End If
+
+            If Trim(fromBsCode) <> Trim(toBsCode) And Trim(toBsCode) <> "" Then
+                cmd.CommandText = "UPDATE `" & WSREC.DBDir & "`.stayoverlist SET sol_bscode = @tobs " &
+                    "WHERE sol_chart = @chart AND sol_ibymd = @ibymd AND sol_symd >= @symd AND sol_symd <= @eymd AND sol_bscode = @frombs"
+                cmd.ExecuteNonQuery()
+            End If
+
+            If PRN Then
+                cmd.CommandText = "UPDATE `" & WSREC.DBDir & "`.odr SET or_eymd = @symd, or_update = DATE_FORMAT(now(),'%Y%m%d%H%i%s'), or_upuser = @user " &
+                    "WHERE or_chart = @chart AND or_ibymd = @ibymd AND or_ymd <= @symd AND or_eymd >= @symd"
+                cmd.ExecuteNonQuery()
+            End If
+        End Using
+
+    End Sub
+
+    ''' <summary>
     ''' Captures a signature image through pelnodexEMRAuth, adds a row to the yearly emrsign table
     ''' named from the first four characters of Ymd, and stores the image in es_sign. The result is
     ''' what the capture call returns.

@@ -12,7 +12,8 @@ Module modStart
 
     Private Const Usage As String =
         "fentaDex <form> [arguments]" & vbLf &
-        "  frmLicenseExchange <kind> <licence no> [baseKind] [yyyyMMdd] [hanbang Y/N]"
+        "  frmLicenseExchange <kind> <licence no> [baseKind] [yyyyMMdd] [hanbang Y/N]" & vbLf &
+        "  frmExchange <chart> <admission yyyyMMdd> [yyyyMMdd] [office]"
 
     Public Sub Main(ByVal args() As String)
         Dim frm As Form
@@ -105,6 +106,15 @@ Module modStart
                 frm.Ymd = If(a(4) = "", Format(Now, "yyyyMMdd"), a(4))
                 frm.Hanbang = (UCase(a(5)) = "Y")
                 frm.licenseLoad(a(1), a(2))
+                Return frm
+            Case "frmExchange"
+                Dim frm As New frmExchange
+                frm.mUsrR = SignedInUser
+                frm.Chart = a(1)
+                frm.Ibymd = a(2)
+                frm.NYmd = If(a(3) = "", Format(Now, "yyyyMMdd"), a(3))
+                frm.NJinchal = a(4)
+                If Not frm.firstSetting() Then Return Nothing
                 Return frm
         End Select
         Return Nothing

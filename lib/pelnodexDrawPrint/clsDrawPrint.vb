@@ -38,11 +38,16 @@ Namespace pelnodexDrawPrint
         Public Sub Set_Position(ByVal e As PrintPageEventArgs, ByVal cols As Integer, ByVal rows As Integer, ByVal offX As Single, ByVal offY As Single)
             bmpPage = Nothing
             g = e.Graphics
+            ' In points: on a printer page Mono places text in points whatever the page unit (hundredths of an inch
+            ' by default), so text in a layout rectangle would land 100/72 too far and be clipped away.
+            g.PageUnit = GraphicsUnit.Point
+            Const toPoints As Single = 72.0F / 100.0F
             SetGrid(cols, rows)
             ' The printer's Graphics starts at the printable corner; taking off the hard margins puts column 0 on the
             ' sheet's edge.
             Dim page As Rectangle = e.PageBounds
-            area = New RectangleF(offX - e.PageSettings.HardMarginX, offY - e.PageSettings.HardMarginY, page.Width, page.Height)
+            area = New RectangleF((offX - e.PageSettings.HardMarginX) * toPoints, (offY - e.PageSettings.HardMarginY) * toPoints,
+                                  page.Width * toPoints, page.Height * toPoints)
             SetQuality()
         End Sub
 

@@ -247,11 +247,13 @@ VALUES
 -- room, bs_etc3 '1'), office 02, 2/3-bed reason 'W'. Opened on a date of the stay it shows the
 -- reason group "자동차보험 2,3인실 입원사유" (WKSREC(1).kSetup10 'M', kSetup4 not 'Y'), or with
 -- kSetup4 'Y' the box "감산유예병실 적용 안함".
+-- frmTransfer: on 20261005 office 02 asked office 01 to take the stay over (bsh_gubun '2', status
+-- '1' = request written, no reply yet), so it_jinchal is 01 and office 01 finds it on its reply list.
 -- ---------------------------------------------------------------------------------------------
 INSERT INTO it (it_chart, it_ibymd, it_ibtime, it_saup, it_fymd, it_jinchal, it_chojae, it_gubun, it_suname, it_jumin,
                 it_teymd, it_tetime, it_bscode, it_tedaegi, it_username, it_etc2, it_etc7, it_etc8, it_sangkumak, it_dc, it_indate,
                 it_enctype, it_birthday, it_sex)
-VALUES ('10009', '20261001', '1000', '1', '20261001', '02', '1', '2', '최지우', '9103152234567',
+VALUES ('10009', '20261001', '1000', '1', '20261001', '01', '1', '2', '최지우', '9103152234567',
         '20261020', '1100', '101010202', '3', 'admin', '1', '0', '00', 0, '0', '20261001100000', '', '19910315', '여');
 
 INSERT INTO ich (ch_itauto, ch_chart, ch_ibymd, ch_saup, ch_yuhyung, ch_startymd, ch_endymd, ch_jabo, ch_kwamok, ch_gubun,
@@ -264,4 +266,11 @@ INSERT INTO bsh (bsh_itauto, bsh_chart, bsh_ibymd, bsh_ymd, bsh_bscode, bsh_etc1
                  bsh_frombscode, bsh_status, bsh_reqsign, bsh_repsign)
 SELECT it_auto, '10009', '20261001', '20261001', '101010202', 'W', '', '0', '02', '1000', '입원', '0', '20261001100000', 'admin',
        '0', '0', '0', '0', '', '', '0', '0', '0'
+  FROM it WHERE it_chart = '10009' AND it_ibymd = '20261001';
+
+INSERT INTO bsh (bsh_itauto, bsh_chart, bsh_ibymd, bsh_ymd, bsh_bscode, bsh_etc3, bsh_jinchal, bsh_time, bsh_dc, bsh_indate, bsh_inuser,
+                 bsh_insign, bsh_upsign, bsh_dcsign, bsh_gubun, bsh_fromjinchal, bsh_status, bsh_request, bsh_reqdate, bsh_requser,
+                 bsh_reqsign, bsh_repsign)
+SELECT it_auto, '10009', '20261001', '20261005', '101010202', '0', '01', '0900', '0', '20261005090000', 'admin',
+       '0', '0', '0', '2', '02', '1', '증상 악화로 전과 요청드립니다.\n내과적 평가 부탁드립니다.', '20261005090000', 'admin', '0', '0'
   FROM it WHERE it_chart = '10009' AND it_ibymd = '20261001';

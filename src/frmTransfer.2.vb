@@ -1,7 +1,6 @@
 Partial Public Class frmTransfer
     Inherits DevComponents.DotNetBar.OfficeForm
 
-    Friend EMRSignAuto As String = ""
 
     ''' <summary>
     ''' Stays False until the Load handler runs, so handlers fired during construction can tell the

@@ -83,7 +83,6 @@ Partial Public Class frmTransfer
     Friend UserRecord As pelnodexVarSetup.clsVarSetup.userRecord
     Friend TRANSFERINDEX As Boolean
     Friend PJinchal As String
-    Friend EMRSIGN As Integer
     ''' <summary>
     ''' Dim at class level is Private, so only this class's own code can read or change these two
     ''' fields.

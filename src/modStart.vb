@@ -13,7 +13,8 @@ Module modStart
     Private Const Usage As String =
         "fentaDex <form> [arguments]" & vbLf &
         "  frmLicenseExchange <kind> <licence no> [baseKind] [yyyyMMdd] [hanbang Y/N]" & vbLf &
-        "  frmExchange <chart> <admission yyyyMMdd> [yyyyMMdd] [office]"
+        "  frmExchange <chart> <admission yyyyMMdd> [yyyyMMdd] [office]" & vbLf &
+        "  frmTransfer <request/reply> <office> [yyyyMMdd] [chart] [admission yyyyMMdd] [emrsign 0/1]"
 
     Public Sub Main(ByVal args() As String)
         Dim frm As Form
@@ -115,6 +116,18 @@ Module modStart
                 frm.NYmd = If(a(3) = "", Format(Now, "yyyyMMdd"), a(3))
                 frm.NJinchal = a(4)
                 If Not frm.firstSetting() Then Return Nothing
+                Return frm
+            Case "frmTransfer"
+                Dim frm As New frmTransfer
+                Dim ymd As String = If(a(3) = "", Format(Now, "yyyyMMdd"), a(3))
+                Dim bsCode As String = ""
+                Dim jinchal As String = bshJinchalSeek(myCon, a(4), a(5), ymd, bsCode)
+                If a(2) <> "" Then jinchal = a(2)
+                frm.UserRecord = SignedInUser
+                frm.TRANSFERINDEX = (a(1) = "reply")
+                frm.PJinchal = a(2)
+                modExchange.EMRSIGN = CInt(Val(a(6)))
+                If Not frm.firstSetting(a(4), a(5), "", ymd, jinchal, bsCode) Then Return Nothing
                 Return frm
         End Select
         Return Nothing

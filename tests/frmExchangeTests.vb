@@ -12,10 +12,8 @@ Public Class frmExchangeTests
         Return frm
     End Function
 
-    ''' <summary>The grid's double-click on row, as the mouse raises it.</summary>
     Private Sub DoubleClick(frm As frmExchange, row As Integer)
-        Dim handler = CType(GetType(FarPoint.Win.Spread.FpSpread).GetField("CellDoubleClickEvent", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm.sprChange), [Delegate])
-        handler.DynamicInvoke(frm.sprChange, New FarPoint.Win.Spread.CellClickEventArgs(row, 0, MouseButtons.Left, False, False))
+        Grid.Raise(frm.sprChange, "CellDoubleClick", row, 0)
     End Sub
 
     ''' <summary>A key pressed in box, as the keyboard raises it.</summary>
@@ -268,3 +266,13 @@ Public Class frmExchangeTests
     End Sub
 
 End Class
+
+''' <summary>
+''' Raises a grid's cell event (CellClick, CellDoubleClick) for a left click on row and column, as the mouse does.
+''' </summary>
+Public Module Grid
+    Public Sub Raise(spread As FarPoint.Win.Spread.FpSpread, eventName As String, row As Integer, column As Integer)
+        Dim handler = CType(GetType(FarPoint.Win.Spread.FpSpread).GetField(eventName & "Event", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(spread), [Delegate])
+        handler.DynamicInvoke(spread, New FarPoint.Win.Spread.CellClickEventArgs(row, column, MouseButtons.Left, False, False))
+    End Sub
+End Module

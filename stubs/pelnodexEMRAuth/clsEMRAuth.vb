@@ -21,7 +21,10 @@ Public Class clsEMRAuth
             If pad.ShowDialog() <> DialogResult.OK Then Return False
             Dim folder As String = Path.GetDirectoryName(imageFile)
             If Not String.IsNullOrEmpty(folder) Then Directory.CreateDirectory(folder)
-            pad.Drawing.Save(imageFile, ImageFormat.Jpeg)
+            ' Through a stream: a file name handed to GDI+ itself would not get Mono's path mapping (MONO_IOMAP).
+            Using stream As New FileStream(imageFile, FileMode.Create)
+                pad.Drawing.Save(stream, ImageFormat.Jpeg)
+            End Using
         End Using
         Return True
     End Function

@@ -29,7 +29,7 @@ Partial Public Class frmTransfer
         SQL = SQL & " ( ad_auto, ad_index, ad_chart, ad_ymd, ad_bscode, ad_jinchal, ad_chk, ad_time, ad_suname, ad_username, ad_message, ad_dc, ad_indate, ad_dcdate, "
         SQL = SQL & " ad_dcuser, ad_etc1, ad_etc2, ad_etc3, ad_etc4, ad_etc5 ) "
         SQL = SQL & " VALUES ( "
-        SQL = SQL & " NULL, '" & SqlText(Index) & "', '" & SqlText(bshR.Chart) & "', '" & SqlText(bshR.Ymd) & "', '" & SqlText(bshR.bsCode) & "', '" & SqlText(bshR.Jinchal) & "', 'Y', '" & Format(Now, "hhmm") & "', '" & SqlText(bshR.Suname) & "', "
+        SQL = SQL & " NULL, '" & SqlText(Index) & "', '" & SqlText(bshR.Chart) & "', '" & SqlText(bshR.Ymd) & "', '" & SqlText(bshR.bsCode) & "', '" & SqlText(bshR.Jinchal) & "', 'Y', '" & Format(Now, "HHmm") & "', '" & SqlText(bshR.Suname) & "', "
         SQL = SQL & " '" & SqlText(UserRecord.ID) & "', '" & SqlText(Comments) & "', '0', DATE_FORMAT(now(),'%Y%m%d%H%i%s'), '', '', '" & SqlText(ComputerTitle) & "', '', '', '', '' ) "
         Call My_EXECUTE(myCon, SQL, WSREC.DBDir)
 

@@ -89,7 +89,7 @@ Public Class frmTransferTests
             Dim where = " WHERE bsh_chart = '12345' AND bsh_ymd = '20261215'"
             Assert.Equal("2|1|03|02|102020102|협진 후 전과 요청드립니다.|admin", Scalar("SELECT CONCAT_WS('|', bsh_gubun, bsh_status, bsh_fromjinchal, bsh_jinchal, bsh_bscode, bsh_request, bsh_requser) FROM bsh" & where))
             Assert.Equal("Transfer Note", Scalar("SELECT bsh_etc4 FROM bshlog" & where))
-            Assert.Equal("02|DR-02", Scalar("SELECT CONCAT_WS('|', ad_jinchal, ad_etc1) FROM addorder WHERE ad_index = '30' AND ad_chart = '12345'"))
+            Assert.Equal("02|DR-02|" & Scalar("SELECT bsh_time FROM bsh" & where), Scalar("SELECT CONCAT_WS('|', ad_jinchal, ad_etc1, ad_time) FROM addorder WHERE ad_index = '30' AND ad_chart = '12345'"))
             Assert.Equal("02", Scalar("SELECT it_jinchal FROM it WHERE it_chart = '12345'"))
             Assert.Equal("02|admin", Scalar("SELECT CONCAT_WS('|', it_jinchal, it_username) FROM itlog WHERE it_chart = '12345'"))
             Assert.Equal("02", Scalar("SELECT jr_jinchal FROM jinryo1.jr202612 WHERE jr_chart = '12345' AND jr_ymd = '20261215'"))

@@ -17,7 +17,9 @@ Module modStart
         "  frmStayingOverList" & vbLf &
         "  frmDischarge <chart> <admission yyyyMMdd> <flag 1 book/2 ward/3 complete> [today yyyyMMdd]" & vbLf &
         "  frmCovidNatlSupport <chart> <admission yyyyMMdd> <yuhyung> [yyyyMMdd] [bscode]" & vbLf &
-        "  frmSpecifyPeriod <chart> <admission yyyyMMdd> <yuhyung> [yyyyMMdd] [bscode] [specifyIndex, 2 = update]"
+        "  frmSpecifyPeriod <chart> <admission yyyyMMdd> <yuhyung> [yyyyMMdd] [bscode] [specifyIndex, 2 = update]" & vbLf &
+        "  frmExchange <chart> <admission yyyyMMdd> [yyyyMMdd] [office]" & vbLf &
+        "  frmTransfer <request/reply> <office> [yyyyMMdd] [chart] [admission yyyyMMdd] [emrsign 0/1]"
 
     Public Sub Main(ByVal args() As String)
         Dim frm As Form
@@ -143,6 +145,27 @@ Module modStart
                 frm.specifyIndex = a(6)
                 frm.Environment_Setting()
                 If Not frm.firstSetting(a(1), a(2), a(3), If(a(4) = "", Format(Now, "yyyyMMdd"), a(4)), a(5)) Then Return Nothing
+                Return frm
+            Case "frmExchange"
+                Dim frm As New frmExchange
+                frm.mUsrR = SignedInUser
+                frm.Chart = a(1)
+                frm.Ibymd = a(2)
+                frm.NYmd = If(a(3) = "", Format(Now, "yyyyMMdd"), a(3))
+                frm.NJinchal = a(4)
+                If Not frm.firstSetting() Then Return Nothing
+                Return frm
+            Case "frmTransfer"
+                Dim frm As New frmTransfer
+                Dim ymd As String = If(a(3) = "", Format(Now, "yyyyMMdd"), a(3))
+                Dim bsCode As String = ""
+                Dim jinchal As String = bshJinchalSeek(myCon, a(4), a(5), ymd, bsCode)
+                If a(2) <> "" Then jinchal = a(2)
+                frm.UserRecord = SignedInUser
+                frm.TRANSFERINDEX = (a(1) = "reply")
+                frm.PJinchal = a(2)
+                modExchange.EMRSIGN = CInt(Val(a(6)))
+                If Not frm.firstSetting(a(4), a(5), "", ymd, jinchal, bsCode) Then Return Nothing
                 Return frm
         End Select
         Return Nothing

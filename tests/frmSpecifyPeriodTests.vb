@@ -3,8 +3,12 @@ Imports Xunit
 
 Public Class frmSpecifyPeriodTests
 
+    ' ich rows of the sample data.
+    Private ichRows As String
+
     Private Function Open(ParamArray args() As String) As frmSpecifyPeriod
         TestDb.Fresh()
+        ichRows = TestDb.Scalar("SELECT COUNT(*) FROM ich")
         Return Prepare(args)
     End Function
 
@@ -118,7 +122,7 @@ Public Class frmSpecifyPeriodTests
             frm.btn_mSave.PerformClick()
             Assert.Empty(boxes.Texts)
             Assert.False(frm.Visible)
-            Assert.Equal("6", TestDb.Scalar("SELECT COUNT(*) FROM ich"))
+            Assert.Equal(ichRows, TestDb.Scalar("SELECT COUNT(*) FROM ich"))
             Assert.Equal("20261210|20261220|1|5|admin", TestDb.Scalar("SELECT CONCAT_WS('|', ch_startymd, ch_endymd, ch_gubun, ch_etc9, ch_upuser) FROM ich WHERE ch_auto = 5"))
             Assert.Equal("5|20261220|5|특정기간변경|admin", TestDb.Scalar("SELECT CONCAT_WS('|', ch_auto, ch_endymd, ch_etc9, ch_etc10, ch_inuser) FROM ichlog"))
         End Using
@@ -160,7 +164,7 @@ Public Class frmSpecifyPeriodTests
             frm.btn_mSave.PerformClick()
             Assert.Equal({message}, boxes.Texts)
             Assert.True(frm.Visible)
-            Assert.Equal("6", TestDb.Scalar("SELECT COUNT(*) FROM ich"))
+            Assert.Equal(ichRows, TestDb.Scalar("SELECT COUNT(*) FROM ich"))
             Assert.Equal("0", TestDb.Scalar("SELECT COUNT(*) FROM ichlog"))
         End Using
     End Sub
@@ -171,7 +175,7 @@ Public Class frmSpecifyPeriodTests
             frm.com_Kwamok.SelectedValue = "01"
             frm.btn_mExit.PerformClick()
             Assert.False(frm.Visible)
-            Assert.Equal("6", TestDb.Scalar("SELECT COUNT(*) FROM ich"))
+            Assert.Equal(ichRows, TestDb.Scalar("SELECT COUNT(*) FROM ich"))
         End Using
     End Sub
 

@@ -22,8 +22,6 @@ Namespace pelnodexDrawPrint
 
         Private g As Graphics
         Private area As RectangleF
-        ' Drawing units per inch of g: 100 on a printer page (GraphicsUnit.Display), BmpDpi on a bitmap.
-        Private unitsPerInch As Single = 100
         Private cols As Integer = 100
         Private rows As Integer = 150
         Private curFont As New System.Drawing.Font(FontFamily.GenericSansSerif, 10, FontStyle.Regular, GraphicsUnit.Point)
@@ -40,13 +38,16 @@ Namespace pelnodexDrawPrint
         Public Sub Set_Position(ByVal e As PrintPageEventArgs, ByVal cols As Integer, ByVal rows As Integer, ByVal offX As Single, ByVal offY As Single)
             bmpPage = Nothing
             g = e.Graphics
+            ' In points: on a printer page Mono places text in points whatever the page unit (hundredths of an inch
+            ' by default), so text in a layout rectangle would land 100/72 too far and be clipped away.
+            g.PageUnit = GraphicsUnit.Point
+            Const toPoints As Single = 72.0F / 100.0F
             SetGrid(cols, rows)
             ' The printer's Graphics starts at the printable corner; taking off the hard margins puts column 0 on the
             ' sheet's edge.
             Dim page As Rectangle = e.PageBounds
-            area = New RectangleF(offX - e.PageSettings.HardMarginX, offY - e.PageSettings.HardMarginY, page.Width, page.Height)
-            g.PageUnit = GraphicsUnit.Display
-            unitsPerInch = 100
+            area = New RectangleF((offX - e.PageSettings.HardMarginX) * toPoints, (offY - e.PageSettings.HardMarginY) * toPoints,
+                                  page.Width * toPoints, page.Height * toPoints)
             SetQuality()
         End Sub
 
@@ -90,15 +91,10 @@ Namespace pelnodexDrawPrint
         ''' Writes text (Nothing writes nothing) in the cells rowTop..rowBottom × colLeft..colRight, vertically centred,
         ''' aligned "L" left, "C" centre or "R" right, on one line per line of text, cut at the cells' edge.
         ''' </summary>
-        ''' <remarks>
-        ''' The text is filled as glyph outlines rather than drawn with DrawString: Mono's printer Graphics places
-        ''' DrawString text at 100/72 of its position (outside the cells), while outlines land where they should.
-        ''' </remarks>
         Public Sub myCelText_ForVB(ByVal text As String, ByVal rowTop As Single, ByVal rowBottom As Single, ByVal colLeft As Single, ByVal colRight As Single, ByVal align As String)
             If String.IsNullOrEmpty(text) Then Return
             Dim target As Graphics = Canvas()
             If target Is Nothing Then Return
-            Dim r As RectangleF = Cells(rowTop, rowBottom, colLeft, colRight)
             Using fmt As New StringFormat(StringFormatFlags.NoWrap)
                 Select Case UCase(Trim(align))
                     Case "C" : fmt.Alignment = StringAlignment.Center
@@ -106,14 +102,8 @@ Namespace pelnodexDrawPrint
                     Case Else : fmt.Alignment = StringAlignment.Near
                 End Select
                 fmt.LineAlignment = StringAlignment.Center
-                Using outline As New Drawing2D.GraphicsPath
-                    ' The em size in drawing units: points are 1/72 inch.
-                    outline.AddString(text, curFont.FontFamily, CInt(curFont.Style), curFont.SizeInPoints / 72 * unitsPerInch, r, fmt)
-                    Dim state As Drawing2D.GraphicsState = target.Save()
-                    target.IntersectClip(r)
-                    target.FillPath(Brushes.Black, outline)
-                    target.Restore(state)
-                End Using
+                fmt.Trimming = StringTrimming.None
+                target.DrawString(text, curFont, Brushes.Black, Cells(rowTop, rowBottom, colLeft, colRight), fmt)
             End Using
         End Sub
 
@@ -165,7 +155,6 @@ Namespace pelnodexDrawPrint
             g = Graphics.FromImage(bmpPage)
             g.Clear(Color.White)
             area = New RectangleF(0, 0, w, h)
-            unitsPerInch = BmpDpi
             bmpTaken = False
             SetQuality()
         End Sub

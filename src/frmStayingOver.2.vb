@@ -330,11 +330,11 @@ Partial Public Class frmStayingOver
     End Sub
 
 
-    Private Sub frmStayingOver_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub frmStayingOver_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub
 
-    Private Sub frmStayingOver_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmStayingOver_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.DesktopLocation = New Point(0, 0)
     End Sub
 
@@ -342,11 +342,11 @@ Partial Public Class frmStayingOver
         listLoad()
     End Sub
 
-    Private Sub btn_mSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn_mSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_mSave.Click
         StaySave(True)
     End Sub
 
-    Private Sub btn_mDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn_mDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_mDelete.Click
         stayDelete()
     End Sub
 
@@ -358,11 +358,11 @@ Partial Public Class frmStayingOver
         stayExcel()
     End Sub
 
-    Private Sub btn_mExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btn_mExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_mExit.Click
         Me.Close()
     End Sub
 
-    Private Sub btn_PatSign_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ChargeSign.Click, btn_NurseSign.Click, btn_DoctorSign.Click
+    Private Sub btn_PatSign_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_PatSign.Click, btn_GuardSign.Click, btn_ChargeSign.Click, btn_NurseSign.Click, btn_DoctorSign.Click
 
         Select Case UCase(sender.name)
             Case "BTN_PATSIGN" : Call signRequest(pic_PatSign, "PATSIGN")
@@ -373,7 +373,7 @@ Partial Public Class frmStayingOver
         End Select
     End Sub
 
-    Private Sub btn_PatSign_Reset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_NurseSign_Reset.Click, btn_DoctorSign_Reset.Click
+    Private Sub btn_PatSign_Reset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_PatSign_Reset.Click, btn_GuardSign_Reset.Click, btn_ChargeSign_Reset.Click, btn_NurseSign_Reset.Click, btn_DoctorSign_Reset.Click
         Try
             Select Case UCase(sender.name)
                 Case "BTN_PATSIGN_RESET" : Call pictureBoxReset(pic_PatSign)
@@ -387,19 +387,19 @@ Partial Public Class frmStayingOver
         End Try
     End Sub
 
-    Private Sub com_GuardianName_DropDown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub com_GuardianName_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles com_GuardianName.DropDown
         stayComboSet(com_GuardianName, "sol_guardianname", " sol_chart  = '" & txt_chart.Text & "' AND sol_guardianname <> '' ")
     End Sub
 
-    Private Sub com_Relation_DropDown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub com_Relation_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles com_Relation.DropDown
         stayComboSet(com_Relation, "sol_relation", " sol_relation <> '' ")
     End Sub
 
-    Private Sub com_Htel_DropDown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub com_Htel_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles com_Htel.DropDown
         stayComboSet(com_Htel, "sol_tel", " sol_chart  = '" & txt_chart.Text & "' AND sol_tel <> '' ")
     End Sub
 
-    Private Sub com_Stel_DropDown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub com_Stel_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles com_Stel.DropDown
         stayComboSet(com_Stel, "sol_hptel", " sol_chart  = '" & txt_chart.Text & "' AND sol_hptel <> '' ")
     End Sub
 

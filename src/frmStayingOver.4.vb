@@ -46,7 +46,7 @@ Partial Public Class frmStayingOver
         jrR.Ymd = Ymd
         jrR.Chojae = "7"
         jrR.Yewe = "*"
-        jrR.Time = Format(Now, "HHMM")
+        jrR.Time = Format(Now, "HHmm")
         jrR.Jy = ""
         jrR.Gongje = ""
         jrR.Gongsang = Trim(dt.Rows(0).Item("it_gongsang") & "")
@@ -306,7 +306,7 @@ Partial Public Class frmStayingOver
 
     End Sub
 
-    Private Sub dt_SYmd_ValueChanged(sender As Object, e As System.EventArgs)
+    Private Sub dt_SYmd_ValueChanged(sender As Object, e As System.EventArgs) Handles dt_SYmd.ValueChanged
         Dim symd As String = Format(dt_SYmd.Value, "yyyyMMdd")
         ComboJinchalSet(symd)
     End Sub
@@ -317,7 +317,7 @@ Partial Public Class frmStayingOver
         InitStayRecord(txt_chart.Text, Format(dt_ibYmd.Value, "yyyyMMdd"), Format(dt_SYmd.Value, "yyyyMMdd"), Format(dt_EYmd.Value, "yyyyMMdd"))
     End Sub
 
-    Private Sub dt_RYmd_ButtonCustomClick(sender As Object, e As System.EventArgs)
+    Private Sub dt_RYmd_ButtonCustomClick(sender As Object, e As System.EventArgs) Handles dt_RYmd.ButtonCustomClick
         dt_RYmd.Value = Now
         dt_RTime.Value = Now
     End Sub
@@ -354,14 +354,14 @@ Partial Public Class frmStayingOver
         End Select
     End Sub
 
-    Private Sub dt_RYmd_ButtonDropDownClick(sender As Object, e As CancelEventArgs)
+    Private Sub dt_RYmd_ButtonDropDownClick(sender As Object, e As CancelEventArgs) Handles dt_RYmd.ButtonDropDownClick
         If dt_RYmd.Value.Year = 9999 Then
             dt_RYmd.Value = Format(dt_RYmd.Value, "9998-MM-dd")
         End If
 
     End Sub
 
-    Private Sub dt_RYmd_PopupClose(sender As Object, e As EventArgs)
+    Private Sub dt_RYmd_PopupClose(sender As Object, e As EventArgs) Handles dt_RYmd.PopupClose
         If dt_RYmd.Value.Year = 9998 Then
             dt_RYmd.Value = Format(dt_RYmd.Value, "9999-MM-dd")
         End If

@@ -357,6 +357,7 @@ And sol_symd <= '{1}' "
 
     Private Sub stayOverShow(solAuto As Double)
         Dim frmList As New frmStayingOver
+        frmList.CurrentUser = ExUsrR
 
         frmList.Left = 0
         frmList.Top = 0

@@ -17,7 +17,8 @@ Module modStart
         "  frmStayingOverList" & vbLf &
         "  frmDischarge <chart> <admission yyyyMMdd> <flag 1 book/2 ward/3 complete> [today yyyyMMdd]" & vbLf &
         "  frmCovidNatlSupport <chart> <admission yyyyMMdd> <yuhyung> [yyyyMMdd] [bscode]" & vbLf &
-        "  frmSpecifyPeriod <chart> <admission yyyyMMdd> <yuhyung> [yyyyMMdd] [bscode] [specifyIndex, 2 = update]"
+        "  frmSpecifyPeriod <chart> <admission yyyyMMdd> <yuhyung> [yyyyMMdd] [bscode] [specifyIndex, 2 = update]" & vbLf &
+        "  frmStayingOver <chart> <admission yyyyMMdd> [leave date yyyyMMdd]"
 
     Public Sub Main(ByVal args() As String)
         Dim frm As Form
@@ -143,6 +144,11 @@ Module modStart
                 frm.specifyIndex = a(6)
                 frm.Environment_Setting()
                 If Not frm.firstSetting(a(1), a(2), a(3), If(a(4) = "", Format(Now, "yyyyMMdd"), a(4)), a(5)) Then Return Nothing
+                Return frm
+            Case "frmStayingOver"
+                Dim frm As New frmStayingOver
+                frm.CurrentUser = SignedInUser
+                If Not frm.firstSetting(a(1), a(2), If(a(3) = "", Format(Now, "yyyyMMdd"), a(3))) Then Return Nothing
                 Return frm
         End Select
         Return Nothing

@@ -1,6 +1,8 @@
 ' Stand-in for DevComponents.Editors.DateTimeAdv DateTimeInput: a date or time box that can be empty. It hosts a
 ' TextBox the user types into (committed on Enter or when leaving it; Up/Down step a day, or a minute for time
-' inputs) and, when the designer shows ButtonDropDown, a button (or Alt+Down) opening a month calendar.
+' inputs) and, when the designer shows ButtonDropDown, a button (or Alt+Down) opening a month calendar
+' (ButtonDropDownClick before it opens, PopupClose when it closes); a visible ButtonCustom shows its Text on a
+' button raising ButtonCustomClick.
 ' Text reads "" when empty, else the value as yyyy-MM-dd, or as CustomFormat when Format = Custom; setting Text
 ' parses yyyy-MM-dd, HH:mm, HH:mm:ss and the current culture's date text into Value. ValueChanged is raised on
 ' every change of Value, except inside BeginInit/EndInit.
@@ -20,6 +22,7 @@ Namespace DevComponents.Editors.DateTimeAdv
 
         Private ReadOnly box As New TextBox()
         Private ReadOnly dropButton As New Button()
+        Private ReadOnly customButton As New Button()
         Private calendar As System.Windows.Forms.MonthCalendar
         Private popup As ToolStripDropDown
         Private mValue As Date
@@ -30,6 +33,9 @@ Namespace DevComponents.Editors.DateTimeAdv
         Private initializing As Boolean
 
         Public Event ValueChanged As EventHandler
+        Public Event ButtonCustomClick As EventHandler
+        Public Event ButtonDropDownClick As CancelEventHandler
+        Public Event PopupClose As EventHandler
 
         Public Sub New()
             SetStyle(ControlStyles.Selectable, False)
@@ -40,6 +46,11 @@ Namespace DevComponents.Editors.DateTimeAdv
             dropButton.Visible = False
             Controls.Add(box)
             Controls.Add(dropButton)
+            customButton.Dock = DockStyle.Right
+            customButton.TabStop = False
+            customButton.Visible = False
+            Controls.Add(customButton)
+            AddHandler customButton.Click, Sub(s, e) RaiseEvent ButtonCustomClick(Me, EventArgs.Empty)
             AddHandler box.Leave, AddressOf Box_Leave
             AddHandler box.KeyDown, AddressOf Box_KeyDown
             AddHandler dropButton.Click, AddressOf DropButton_Click
@@ -147,6 +158,9 @@ Namespace DevComponents.Editors.DateTimeAdv
         Public Sub EndInit() Implements ISupportInitialize.EndInit
             initializing = False
             dropButton.Visible = ButtonDropDown.Visible
+            customButton.Text = ButtonCustom.Text
+            customButton.Width = TextRenderer.MeasureText(ButtonCustom.Text, Font).Width + 8
+            customButton.Visible = ButtonCustom.Visible
             ShowText()
         End Sub
 
@@ -240,12 +254,16 @@ Namespace DevComponents.Editors.DateTimeAdv
 
         Private Sub ShowCalendar()
             CommitTyped()
+            Dim ce As New CancelEventArgs()
+            RaiseEvent ButtonDropDownClick(Me, ce)
+            If ce.Cancel Then Return
             If popup Is Nothing Then
                 calendar = New System.Windows.Forms.MonthCalendar() With {.MaxSelectionCount = 1}
                 Dim host As New ToolStripControlHost(calendar) With {.Margin = Padding.Empty, .Padding = Padding.Empty}
                 popup = New ToolStripDropDown() With {.Padding = Padding.Empty}
                 popup.Items.Add(host)
                 AddHandler calendar.DateSelected, AddressOf Calendar_DateSelected
+                AddHandler popup.Closed, Sub(s, e) RaiseEvent PopupClose(Me, EventArgs.Empty)
             End If
             Dim shown As Date = If(mEmpty, Date.Today, mValue.Date)
             If shown > calendar.MaxDate Then shown = calendar.MaxDate

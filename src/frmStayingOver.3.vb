@@ -287,12 +287,9 @@ Partial Public Class frmStayingOver
     ''' from endYmd up to the old end are processed the same way.
     ''' </summary>
     Private Sub UpdateJr(ByVal nsolR As stayOverListRecord, ByVal endYmd As String)
-        Dim adYmd As String
-
             jrUpdate(nsolR.Saup, nsolR.Chart, nsolR.Symd, endYmd, nsolR.AdmissionDate, nsolR.Kwamok)
             If Trim(nsolR.Symd) > Trim(SelectedStay.Symd) Then
-                adYmd = Format(DateAdd("d", -1, sFormat(nsolR.Symd, "0000-00-00")), "yyyyMMdd")
-                jrUpdate(nsolR.Saup, nsolR.Chart, SelectedStay.Symd, adYmd, nsolR.AdmissionDate, nsolR.Kwamok, True)
+                jrUpdate(nsolR.Saup, nsolR.Chart, SelectedStay.Symd, nsolR.Symd, nsolR.AdmissionDate, nsolR.Kwamok, True)
             End If
         If Trim(endYmd) < Trim(SelectedStay.Eymd) Then jrUpdate(nsolR.Saup, nsolR.Chart, endYmd, SelectedStay.Eymd, nsolR.AdmissionDate, nsolR.Kwamok, True)
     End Sub

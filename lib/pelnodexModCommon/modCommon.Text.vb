@@ -80,13 +80,6 @@ Namespace pelnodexModCommon
         End Function
 
         ''' <summary>
-        ''' Format(Val(value), mask), e.g. sFormat("20261215", "0000-00-00") = "2026-12-15".
-        ''' </summary>
-        Public Function sFormat(ByVal value As Object, ByVal mask As String) As String
-            Return Format(myVal(value), mask)
-        End Function
-
-        ''' <summary>
         ''' Prepares free text (reason, request, reply) for storing: line breaks become vbLf, trailing
         ''' blanks and line breaks are cut, and maxLength &gt; 0 cuts the text to that length.
         ''' It does not escape: the text is stored through SqlText/EscapeString at the point of use.

@@ -21,7 +21,12 @@ Public Class clsEMRAuth
             If pad.ShowDialog() <> DialogResult.OK Then Return False
             Dim folder As String = Path.GetDirectoryName(imageFile)
             If Not String.IsNullOrEmpty(folder) Then Directory.CreateDirectory(folder)
-            pad.Drawing.Save(imageFile, ImageFormat.Jpeg)
+            ' A Windows-style name ("...\tmp\x.jpg") is found in two places under Mono: file functions (Dir, Kill,
+            ' FileStream) map it (MONO_IOMAP), GDI+ (New Bitmap(file)) takes it literally. Write it for both.
+            Using fs As FileStream = File.Create(imageFile)
+                pad.Drawing.Save(fs, ImageFormat.Jpeg)
+            End Using
+            If Path.DirectorySeparatorChar <> "\"c AndAlso imageFile.Contains("\") Then pad.Drawing.Save(imageFile, ImageFormat.Jpeg)
         End Using
         Return True
     End Function

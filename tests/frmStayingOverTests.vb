@@ -30,6 +30,15 @@ Public Class frmStayingOverTests
         frm.dt_ETime.Text = Mid(eYmdHms, 12)
     End Sub
 
+    ''' <summary>On fresh sample data, saves a new overnight leave of chart 12345 from the start; returns the messages.</summary>
+    Private Function SaveNewOvernight(ByVal sYmdHms As String, ByVal eYmdHms As String) As List(Of String)
+        Using frm = Open("frmStayingOver", "12345", "20261205", "20261215"), boxes As New MessageBoxes()
+            SetLeave(frm, True, sYmdHms, eYmdHms)
+            frm.btn_mSave.PerformClick()
+            Return boxes.Texts
+        End Using
+    End Function
+
     Private Shared Function Chojae(ByVal table As String, ByVal chart As String, ByVal ymd As String) As String
         Dim prefix = If(table.StartsWith("jinryo1."), "jr", "dd")
         Return TestDb.Scalar($"SELECT IFNULL(GROUP_CONCAT({prefix}_chojae ORDER BY {prefix}_chojae), '-') FROM {table} WHERE {prefix}_chart = '{chart}' AND {prefix}_ymd = '{ymd}'")
@@ -97,6 +106,228 @@ Public Class frmStayingOverTests
         End Using
     End Sub
 
+    ' ---- 2. Save an outing or an overnight leave ----
+
+    <Fact>
+    Public Sub Saving_an_outing_writes_its_row_and_closes()
+        Using frm = Open("frmStayingOver", "12345", "20261205", "20261215"), boxes As New MessageBoxes()
+            SetLeave(frm, False, "2026-12-15 10:00:00", "2026-12-15 15:00:00")
+            frm.com_GuardianName.Text = "박서연"
+            frm.com_Relation.Text = "딸"
+            frm.txt_Reason.Text = "은행 업무"
+            frm.btn_mSave.PerformClick()
+            Assert.Empty(boxes.Texts)
+            Assert.True(frm.IsDisposed)
+        End Using
+        Assert.Equal("0|0|20261215|100000|20261215|150000|99991231|박서연|딸|은행 업무|박지훈|admin|102020102",
+                     TestDb.Scalar("SELECT CONCAT_WS('|', sol_index, sol_check, sol_symd, sol_stime, sol_eymd, sol_etime, sol_rymd, sol_guardianname, sol_relation, sol_reason, sol_doctor, sol_inuser, sol_bscode) FROM stayoverlist WHERE sol_chart = '12345' AND sol_symd = '20261215'"))
+        Assert.Equal("1", Chojae("jinryo1.jr202612", "12345", "20261215"))
+    End Sub
+
+    <Fact>
+    Public Sub Saving_an_overnight_leave_marks_its_nights_in_the_order_tables()
+        Dim before = Format(Now, "HHmm")
+        Assert.Empty(SaveNewOvernight("2026-12-15 10:00:00", "2026-12-17 11:00:00"))
+        Dim after = Format(Now, "HHmm")
+        Assert.Equal("1|0", TestDb.Scalar("SELECT CONCAT_WS('|', sol_index, sol_check) FROM stayoverlist WHERE sol_chart = '12345' AND sol_symd = '20261215'"))
+        ' the order row of the 15th is marked; the 16th gets a new order row and detail row; the return day is not a night away
+        Assert.Equal("7", Chojae("jinryo1.jr202612", "12345", "20261215"))
+        Assert.Equal("7", Chojae("jinryo1.jr202612", "12345", "20261216"))
+        Assert.Equal("-", Chojae("jinryo1.jr202612", "12345", "20261217"))
+        Assert.Equal("7", Chojae("d00013000", "12345", "20261216"))
+        Assert.Equal("1|03|03|박민호|M|66", TestDb.Scalar("SELECT CONCAT_WS('|', jr_saup, jr_jinchal, jr_kwamok, jr_suname, jr_sex, jr_age) FROM jinryo1.jr202612 WHERE jr_chart = '12345' AND jr_ymd = '20261216'"))
+        Assert.Contains(TestDb.Scalar("SELECT jr_time FROM jinryo1.jr202612 WHERE jr_chart = '12345' AND jr_ymd = '20261216'"), {before, after})
+    End Sub
+
+    <Fact>
+    Public Sub A_leave_in_a_month_without_order_tables_creates_them()
+        SaveNewOvernight("2026-12-31 10:00:00", "2027-01-02 11:00:00")
+        Assert.Equal("7", Chojae("jinryo1.jr202612", "12345", "20261231"))
+        Assert.Equal("7", Chojae("jinryo1.jr202701", "12345", "20270101"))
+    End Sub
+
+    <Fact>
+    Public Sub Moving_an_overnight_leave_resets_the_dropped_nights()
+        SaveNewOvernight("2026-12-15 10:00:00", "2026-12-18 10:00:00")
+        Using boxes As New MessageBoxes(), frm = CType(modStart.PrepareForm({"frmStayingOver", "12345", "20261205", "20261216"}), frmStayingOver)
+            frm.Show()
+            frm.dt_SYmd.Value = #2026-12-16#
+            frm.dt_EYmd.Value = #2026-12-17#
+            frm.btn_mSave.PerformClick()
+            Assert.Empty(boxes.Texts)
+        End Using
+        Assert.Equal("20261216|20261217", TestDb.Scalar("SELECT CONCAT_WS('|', sol_symd, sol_eymd) FROM stayoverlist WHERE sol_chart = '12345' AND sol_index = '1' AND sol_symd > '20261210'"))
+        Assert.Equal("1", Chojae("jinryo1.jr202612", "12345", "20261215"))
+        Assert.Equal("7", Chojae("jinryo1.jr202612", "12345", "20261216"))
+        Assert.Equal("1", Chojae("jinryo1.jr202612", "12345", "20261217"))
+        Assert.Equal("1", Chojae("d00013000", "12345", "20261217"))
+    End Sub
+
+    <Theory>
+    <InlineData(False, "2026-12-16 10:00:00", "2026-12-15 15:00:00", "", "외출/외박시작일자가 종료일자보다 큽니다.!!")>
+    <InlineData(False, "2026-12-15 10:00:00", "2026-12-15 15:00:00", "2026-12-14", "외출/외박일자가 귀원일자보다 큽니다.!!")>
+    <InlineData(True, "2026-12-15 10:00:00", "2026-12-15 23:00:00", "", "외박은 동일한 일자로 등록할 수 없습니다.!!")>
+    <InlineData(False, "2026-12-15 10:00:00", "2026-12-16 10:00:00", "", "외출인경우 기간이 24시간 미만이어야합니다.!!")>
+    <InlineData(True, "2026-12-15 10:00:00", "2026-12-17 10:00:00", "2027-01-16", " 귀원일자를 잘 못 입력하였습니다.!!")>
+    Public Sub Save_refuses_wrong_dates(overnight As Boolean, start As String, [end] As String, returnYmd As String, message As String)
+        Using frm = Open("frmStayingOver", "12345", "20261205", "20261215"), boxes As New MessageBoxes()
+            SetLeave(frm, overnight, start, [end])
+            If returnYmd <> "" Then frm.dt_RYmd.Value = CDate(returnYmd)
+            frm.btn_mSave.PerformClick()
+            Assert.Equal({message}, boxes.Texts)
+            Assert.False(frm.IsDisposed)
+        End Using
+        Assert.Equal("1", TestDb.Scalar("SELECT COUNT(*) FROM stayoverlist WHERE sol_chart = '12345'"))
+    End Sub
+
+    <Theory>
+    <InlineData("2026-12-16 09:00:00", "외박 시간이 24시간미만입니다. 그래도 계속 하시겠습니까?", "Yes", "2")>
+    <InlineData("2026-12-16 09:00:00", "외박 시간이 24시간미만입니다. 그래도 계속 하시겠습니까?", "No", "1")>
+    <InlineData("2026-12-23 10:00:00", " 외박기간이 일주일을 초과합니다.!!" & vbCrLf & " 그래도 계속 하시겠습니까?", "No", "1")>
+    Public Sub Save_asks_about_a_short_or_long_overnight_leave(endText As String, question As String, answer As String, rows As String)
+        Using frm = Open("frmStayingOver", "12345", "20261205", "20261215"), boxes As New MessageBoxes([Enum].Parse(GetType(DialogResult), answer))
+            SetLeave(frm, True, "2026-12-15 10:00:00", endText)
+            frm.btn_mSave.PerformClick()
+            Assert.Equal({question}, boxes.Texts)
+        End Using
+        Assert.Equal(rows, TestDb.Scalar("SELECT COUNT(*) FROM stayoverlist WHERE sol_chart = '12345'"))
+    End Sub
+
+    ' ---- 3. Return or discharge ----
+
+    <Theory>
+    <InlineData(False, "1")>
+    <InlineData(True, "2")>
+    Public Sub A_return_date_marks_the_leave_returned_or_discharged(discharged As Boolean, check As String)
+        Using frm = Open("frmStayingOver", "10002", "20261201", "20261215"), boxes As New MessageBoxes()
+            If discharged Then frm.chk퇴원.Checked = True Else frm.chk귀원.Checked = True
+            frm.dt_RYmd.Value = #2026-12-15#
+            frm.dt_RTime.Text = "16:00:00"
+            frm.btn_mSave.PerformClick()
+            Assert.Empty(boxes.Texts)
+        End Using
+        Assert.Equal(check & "|20261215|160000", TestDb.Scalar("SELECT CONCAT_WS('|', sol_check, sol_rymd, sol_rtime) FROM stayoverlist WHERE sol_auto = 3"))
+    End Sub
+
+    <Fact>
+    Public Sub Today_sets_the_return_date_and_reset_takes_it_back_to_not_returned()
+        Using frm = Open("frmStayingOver", "10002", "20261201", "20261215")
+            frm.dt_RYmd.Controls.OfType(Of Button)().First(Function(b) b.Text = "Today").PerformClick()
+            Assert.Equal(Format(Now, "yyyy-MM-dd"), frm.dt_RYmd.Text)
+            frm.btnRReset.PerformClick()
+            Assert.Equal("9999-12-31", frm.dt_RYmd.Text)
+        End Using
+    End Sub
+
+    ' ---- 4. Delete ----
+
+    <Theory>
+    <InlineData("Yes", "0", "1")>
+    <InlineData("No", "1", "7")>
+    Public Sub Delete_asks_then_removes_the_leave_and_resets_its_nights(answer As String, rows As String, night As String)
+        SaveNewOvernight("2026-12-15 10:00:00", "2026-12-17 10:00:00")
+        Using boxes As New MessageBoxes([Enum].Parse(GetType(DialogResult), answer)), frm = CType(modStart.PrepareForm({"frmStayingOver", "12345", "20261205", "20261215"}), frmStayingOver)
+            frm.Show()
+            frm.btn_mDelete.PerformClick()
+            Assert.Equal({"박민호님의 2026년 12월 15일의 외출/외박기록을 삭제 하시겠습니까?"}, boxes.Texts)
+            Assert.Equal(answer = "Yes", frm.IsDisposed)
+        End Using
+        Assert.Equal(rows, TestDb.Scalar("SELECT COUNT(*) FROM stayoverlist WHERE sol_chart = '12345' AND sol_symd = '20261215'"))
+        Assert.Equal(night, Chojae("jinryo1.jr202612", "12345", "20261215"))
+        Assert.Equal(night, Chojae("jinryo1.jr202612", "12345", "20261216"))
+        Assert.Equal(night, Chojae("d00013000", "12345", "20261216"))
+    End Sub
+
+    ' ---- 5. Signatures ----
+
+    <Theory>
+    <InlineData("btn_PatSign", "pic_PatSign")>
+    <InlineData("btn_GuardSign", "pic_GuardSign")>
+    <InlineData("btn_DoctorSign", "pic_DoctorSign")>
+    <InlineData("btn_NurseSign", "pic_NurseSign")>
+    <InlineData("btn_ChargeSign", "pic_ChargeSign")>
+    Public Sub Each_sign_button_takes_a_signature_from_the_pad_and_its_reset_clears_it(button As String, picture As String)
+        Using frm = Open("frmStayingOver", "12345", "20261205", "20261215"), dialogs As New Dialogs(Dialogs.Sign())
+            Dim member = Function(name As String) GetType(frmStayingOver).GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(frm)
+            Dim pic = CType(member(picture), PictureBox)
+            CType(member(button), DevComponents.DotNetBar.ButtonX).PerformClick()
+            Assert.NotNull(pic.Image)
+            CType(member(button & "_Reset"), DevComponents.DotNetBar.ButtonX).PerformClick()
+            Assert.Null(pic.Image)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Signatures_are_saved_and_shown_again()
+        Using frm = Open("frmStayingOver", "12345", "20261205", "20261215"), boxes As New MessageBoxes(), dialogs As New Dialogs(Dialogs.Sign(), Dialogs.Sign())
+            frm.btn_PatSign.PerformClick()
+            frm.btn_GuardSign.PerformClick()
+            frm.com_Doctor.SelectedIndex = 0                 ' 01 김철수, who has a stored signature
+            frm.btnCallDocSign.PerformClick()
+            frm.btnNsUserSign.PerformClick()                 ' admin's stored signature
+            frm.btnChargeUserSign.PerformClick()
+            frm.btn_mSave.PerformClick()
+        End Using
+        Assert.Equal("1|1|1|1|1", TestDb.Scalar("SELECT CONCAT_WS('|', sol_patsign IS NOT NULL, sol_guardsign IS NOT NULL, sol_doctorsign IS NOT NULL, sol_nursesign IS NOT NULL, sol_damdangsign IS NOT NULL) FROM stayoverlist WHERE sol_chart = '12345' AND sol_symd = '20261215'"))
+        Using dialogs As New Dialogs(Dialogs.Press("확인")), frm = CType(modStart.PrepareForm({"frmStayingOver", "12345", "20261205", "20261215"}), frmStayingOver)
+            Assert.NotNull(frm.pic_PatSign.Image)
+            Assert.NotNull(frm.pic_GuardSign.Image)
+            Assert.Equal(60, frm.pic_DoctorSign.Image.Width)
+            Assert.NotNull(frm.pic_NurseSign.Image)
+            Assert.NotNull(frm.pic_ChargeSign.Image)
+        End Using
+    End Sub
+
+    ' ---- 6. Reason phrases ----
+
+    <Fact>
+    Public Sub A_picked_phrase_is_added_to_the_reason()
+        Using frm = Open("frmStayingOver", "12345", "20261205", "20261215"), dialogs As New Dialogs(Dialogs.Pick())
+            frm.txt_Reason.Text = "보호자 동반"
+            frm.btn_Seek.PerformClick()
+            Assert.Equal("보호자 동반" & vbLf & "가족 행사 참석", frm.txt_Reason.Text.Replace(vbCr, ""))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub The_reason_is_registered_as_a_phrase()
+        Using frm = Open("frmStayingOver", "12345", "20261205", "20261215"), boxes As New MessageBoxes()
+            frm.txt_Reason.Text = "병원 외 진료"
+            frm.btn_SoAdd.PerformClick()
+            Assert.Equal({"상용구로 등록되었습니다."}, boxes.Texts)
+        End Using
+        Assert.Equal("병원 외 진료", TestDb.Scalar("SELECT so_myung FROM so WHERE so_gubun = 'C' AND so_code = '04'"))
+    End Sub
+
+    ' ---- 7. Print the leave form ----
+
+    <Fact>
+    Public Sub Print_saves_the_leave_first_and_prints_it()
+        Using frm = Open("frmStayingOver", "12345", "20261205", "20261215"), boxes As New MessageBoxes()
+            SetLeave(frm, False, "2026-12-15 10:00:00", "2026-12-15 15:00:00")
+            frm.btnPrint.PerformClick()
+            Assert.Equal({"출력하시겠습니까?"}, boxes.Texts)
+            Assert.False(frm.IsDisposed)
+        End Using
+        Assert.Equal("1", TestDb.Scalar("SELECT COUNT(*) FROM stayoverlist WHERE sol_chart = '12345' AND sol_symd = '20261215'"))
+    End Sub
+
+    ' ---- 8. Past values in the drop-downs ----
+
+    <Fact>
+    Public Sub Guardian_relation_and_phone_lists_offer_past_values()
+        Using frm = Open("frmStayingOver", "10002", "20261201", "20261215")
+            Raise(frm.com_GuardianName, "OnDropDown", EventArgs.Empty)
+            Raise(frm.com_Relation, "OnDropDown", EventArgs.Empty)
+            Raise(frm.com_Htel, "OnDropDown", EventArgs.Empty)
+            Raise(frm.com_Stel, "OnDropDown", EventArgs.Empty)
+            Assert.Equal({"김지은"}, frm.com_GuardianName.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+            Assert.Equal({"딸", "아들"}, frm.com_Relation.Items.Cast(Of Object).Select(Function(o) o.ToString()).OrderBy(Function(x) x))
+            Assert.Equal({"02-234-5678"}, frm.com_Htel.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+            Assert.Equal({"010-3333-4444"}, frm.com_Stel.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+        End Using
+    End Sub
+
 End Class
 
 ''' <summary>
@@ -131,6 +362,22 @@ Friend Class Dialogs
                    d.Texts.Add(f.Controls.OfType(Of Label)().First().Text)
                    f.Controls.OfType(Of Button)().First(Function(b) b.Text = caption).PerformClick()
                End Sub
+    End Function
+
+    ''' <summary>The signature pad: draws a stroke and presses 확인.</summary>
+    Public Shared Function Sign() As Action(Of Form, Dialogs)
+        Return Sub(f, d)
+                   Dim pad = CType(f.GetType().GetField("pad", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Panel)
+                   Dim fire = Sub(name As String, x As Integer) pad.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(pad, {New MouseEventArgs(MouseButtons.Left, 1, x, 20, 0)})
+                   fire("OnMouseDown", 10)
+                   fire("OnMouseMove", 200)
+                   f.Controls.OfType(Of Button)().First(Function(b) b.Name = "btnOk").PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>The phrase picker: takes the first phrase.</summary>
+    Public Shared Function Pick() As Action(Of Form, Dialogs)
+        Return Sub(f, d) f.Controls.OfType(Of Button)().First(Function(b) b.Name = "btnOk").PerformClick()
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose

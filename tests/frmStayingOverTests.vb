@@ -193,6 +193,18 @@ Public Class frmStayingOverTests
         Assert.Equal(rows, TestDb.Scalar("SELECT COUNT(*) FROM stayoverlist WHERE sol_chart = '12345'"))
     End Sub
 
+    <Fact>
+    Public Sub Cancel_starts_a_new_leave_for_the_same_patient()
+        Using frm = Open("frmStayingOver", "10002", "20261201", "20261215"), boxes As New MessageBoxes()
+            frm.btnCancel.PerformClick()
+            Assert.Equal("9999-12-31", frm.dt_RYmd.Text)
+            SetLeave(frm, False, "2026-12-15 10:00:00", "2026-12-15 15:00:00")
+            frm.btn_mSave.PerformClick()
+        End Using
+        Assert.Equal("20261213", TestDb.Scalar("SELECT sol_symd FROM stayoverlist WHERE sol_auto = 3"))
+        Assert.Equal("0|이순자|101010201", TestDb.Scalar("SELECT CONCAT_WS('|', sol_index, sol_suname, sol_bscode) FROM stayoverlist WHERE sol_chart = '10002' AND sol_symd = '20261215'"))
+    End Sub
+
     ' ---- 3. Return or discharge ----
 
     <Theory>

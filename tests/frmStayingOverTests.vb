@@ -11,15 +11,10 @@ Public Class frmStayingOverTests
         Return frm
     End Function
 
-    ''' <summary>Raises a control's event as the control itself would (its protected On... method).</summary>
-    Private Shared Sub Raise(ByVal target As Object, ByVal onMethod As String, ByVal e As EventArgs)
-        target.GetType().GetMethod(onMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
-    End Sub
-
-    ''' <summary>Clicks a row of the leave list as the user would (FpSpread.CellClick).</summary>
-    Private Shared Sub ClickListRow(ByVal frm As frmStayingOver, ByVal row As Integer)
-        Dim handler = CType(GetType(FarPoint.Win.Spread.FpSpread).GetField("CellClickEvent", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm.spr_StayingOver), EventHandler(Of FarPoint.Win.Spread.CellClickEventArgs))
-        handler(frm.spr_StayingOver, New FarPoint.Win.Spread.CellClickEventArgs(row, 1, MouseButtons.Left, False, False))
+    ''' <summary>Clicks (CellClick) or double-clicks (CellDoubleClick) a row of a spread as the user would.</summary>
+    Private Shared Sub ClickRow(ByVal spread As FarPoint.Win.Spread.FpSpread, ByVal eventName As String, ByVal row As Integer)
+        Dim handler = CType(GetType(FarPoint.Win.Spread.FpSpread).GetField(eventName & "Event", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(spread), EventHandler(Of FarPoint.Win.Spread.CellClickEventArgs))
+        handler(spread, New FarPoint.Win.Spread.CellClickEventArgs(row, 1, MouseButtons.Left, False, False))
     End Sub
 
     Private Shared Sub SetLeave(ByVal frm As frmStayingOver, ByVal overnight As Boolean, ByVal sYmdHms As String, ByVal eYmdHms As String)
@@ -99,7 +94,7 @@ Public Class frmStayingOverTests
     Public Sub Clicking_a_listed_leave_opens_it()
         Using frm = Open("frmStayingOver", "10002", "20261201", "20261215")
             Assert.Equal("2", frm.spr_StayingOver.ActiveSheet.Cells(1, 8).Text)
-            ClickListRow(frm, 1)
+            ClickRow(frm.spr_StayingOver, "CellClick", 1)
             Assert.True(frm.chk_Goout.Checked)
             Assert.Equal("2026-12-05", frm.dt_SYmd.Text)
             Assert.Equal("가족 행사 참석", frm.txt_Reason.Text)
@@ -135,7 +130,7 @@ Public Class frmStayingOverTests
         Assert.Equal("7", Chojae("jinryo1.jr202612", "12345", "20261216"))
         Assert.Equal("-", Chojae("jinryo1.jr202612", "12345", "20261217"))
         Assert.Equal("7", Chojae("d00013000", "12345", "20261216"))
-        Assert.Equal("1|03|03|박민호|M|66", TestDb.Scalar("SELECT CONCAT_WS('|', jr_saup, jr_jinchal, jr_kwamok, jr_suname, jr_sex, jr_age) FROM jinryo1.jr202612 WHERE jr_chart = '12345' AND jr_ymd = '20261216'"))
+        Assert.Equal("1|03|03|박민호|남|66", TestDb.Scalar("SELECT CONCAT_WS('|', jr_saup, jr_jinchal, jr_kwamok, jr_suname, jr_sex, jr_age) FROM jinryo1.jr202612 WHERE jr_chart = '12345' AND jr_ymd = '20261216'"))
         Assert.Contains(TestDb.Scalar("SELECT jr_time FROM jinryo1.jr202612 WHERE jr_chart = '12345' AND jr_ymd = '20261216'"), {before, after})
     End Sub
 
@@ -314,14 +309,36 @@ Public Class frmStayingOverTests
     ' ---- 7. Print the leave form ----
 
     <Fact>
-    Public Sub Print_saves_the_leave_first_and_prints_it()
+    Public Sub Print_saves_the_leave_first_and_prints_its_form()
         Using frm = Open("frmStayingOver", "12345", "20261205", "20261215"), boxes As New MessageBoxes()
             SetLeave(frm, False, "2026-12-15 10:00:00", "2026-12-15 15:00:00")
+            frm.txt_Reason.Text = "은행 업무"
+            Dim since = Now.AddSeconds(-1)
             frm.btnPrint.PerformClick()
             Assert.Equal({"출력하시겠습니까?"}, boxes.Texts)
             Assert.False(frm.IsDisposed)
+            ' The leave form's text is drawn as outlines: the PDF holds no text to compare, only a page.
+            Assert.NotEqual("", Printed.PdfText(since))
         End Using
         Assert.Equal("1", TestDb.Scalar("SELECT COUNT(*) FROM stayoverlist WHERE sol_chart = '12345' AND sol_symd = '20261215'"))
+    End Sub
+
+    <Fact>
+    Public Sub The_patients_list_is_printed_and_saved_as_Excel()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "stayover-patient-test.xls")
+        IO.File.Delete(file)
+        Using frm = Open("frmStayingOver", "10002", "20261201", "20261215"), boxes As New MessageBoxes() With {.FileName = file}
+            Dim since = Now.AddSeconds(-1)
+            frm.btn_mPrint.PerformClick()
+            Dim text = Printed.PdfText(since)
+            Assert.All({"환자별 외출/외박 리스트", "수진자명 : 이순자", "2026-12-13 10:00:00"}, Sub(part) Assert.Contains(part, text))
+            frm.btn_mExcel.PerformClick()
+        End Using
+        Using stream = IO.File.OpenRead(file)
+            Dim sheet = NPOI.SS.UserModel.WorkbookFactory.Create(stream).GetSheetAt(0)
+            Assert.Equal(2, sheet.LastRowNum)
+            Assert.Equal("2026-12-13 10:00:00", sheet.GetRow(1).GetCell(4).ToString())
+        End Using
     End Sub
 
     ' ---- 8. Past values in the drop-downs ----
@@ -329,15 +346,36 @@ Public Class frmStayingOverTests
     <Fact>
     Public Sub Guardian_relation_and_phone_lists_offer_past_values()
         Using frm = Open("frmStayingOver", "10002", "20261201", "20261215")
-            Raise(frm.com_GuardianName, "OnDropDown", EventArgs.Empty)
-            Raise(frm.com_Relation, "OnDropDown", EventArgs.Empty)
-            Raise(frm.com_Htel, "OnDropDown", EventArgs.Empty)
-            Raise(frm.com_Stel, "OnDropDown", EventArgs.Empty)
+            Raise(frm.com_GuardianName, "OnDropDown")
+            Raise(frm.com_Relation, "OnDropDown")
+            Raise(frm.com_Htel, "OnDropDown")
+            Raise(frm.com_Stel, "OnDropDown")
             Assert.Equal({"김지은"}, frm.com_GuardianName.Items.Cast(Of Object).Select(Function(o) o.ToString()))
             Assert.Equal({"딸", "아들"}, frm.com_Relation.Items.Cast(Of Object).Select(Function(o) o.ToString()).OrderBy(Function(x) x))
             Assert.Equal({"02-234-5678"}, frm.com_Htel.Items.Cast(Of Object).Select(Function(o) o.ToString()))
             Assert.Equal({"010-3333-4444"}, frm.com_Stel.Items.Cast(Of Object).Select(Function(o) o.ToString()))
         End Using
+    End Sub
+
+    ' ---- The list opens a leave ----
+
+    <Fact>
+    Public Sub The_list_opens_a_leave_with_its_user_who_is_written_on_save()
+        TestDb.Fresh()
+        Dim edit As Action(Of Form, Dialogs) = Sub(f, d)
+                                                   Dim leave = CType(f, frmStayingOver)
+                                                   d.Texts.Add(leave.txt_chart.Text)
+                                                   leave.txt_Reason.Text = "성탄절 귀가"
+                                                   leave.btn_mSave.PerformClick()
+                                               End Sub
+        Using list = CType(modStart.PrepareForm({"frmStayingOverList"}), frmStayingOverList), boxes As New MessageBoxes(), dialogs As New Dialogs(edit)
+            list.Show()
+            list.dt_sYmd.Text = "2026-12-13"
+            list.btn_mSearch.PerformClick()
+            ClickRow(list.spr_StayingOver, "CellDoubleClick", 0)
+            Assert.Equal({"10002"}, dialogs.Texts)
+        End Using
+        Assert.Equal("성탄절 귀가|admin", TestDb.Scalar("SELECT CONCAT_WS('|', sol_reason, sol_upuser) FROM stayoverlist WHERE sol_auto = 3"))
     End Sub
 
 End Class

@@ -19,7 +19,8 @@ Module modStart
         "  frmCovidNatlSupport <chart> <admission yyyyMMdd> <yuhyung> [yyyyMMdd] [bscode]" & vbLf &
         "  frmSpecifyPeriod <chart> <admission yyyyMMdd> <yuhyung> [yyyyMMdd] [bscode] [specifyIndex, 2 = update]" & vbLf &
         "  frmExchange <chart> <admission yyyyMMdd> [yyyyMMdd] [office]" & vbLf &
-        "  frmTransfer <request/reply> <office> [yyyyMMdd] [chart] [admission yyyyMMdd] [emrsign 0/1]"
+        "  frmTransfer <request/reply> <office> [yyyyMMdd] [chart] [admission yyyyMMdd] [emrsign 0/1]" & vbLf &
+        "  frmStayingOver <chart> <admission yyyyMMdd> [leave date yyyyMMdd]"
 
     Public Sub Main(ByVal args() As String)
         Dim frm As Form
@@ -166,6 +167,11 @@ Module modStart
                 frm.PJinchal = a(2)
                 modExchange.EMRSIGN = CInt(Val(a(6)))
                 If Not frm.firstSetting(a(4), a(5), "", ymd, jinchal, bsCode) Then Return Nothing
+                Return frm
+            Case "frmStayingOver"
+                Dim frm As New frmStayingOver
+                frm.CurrentUser = SignedInUser
+                If Not frm.firstSetting(a(1), a(2), If(a(3) = "", Format(Now, "yyyyMMdd"), a(3))) Then Return Nothing
                 Return frm
         End Select
         Return Nothing

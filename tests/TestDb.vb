@@ -111,3 +111,63 @@ Public Module Printed
     End Function
 
 End Module
+
+''' <summary>
+''' Acts on the modal windows a job opens besides message boxes (MyMsg, the signature pad, the phrase picker), one
+''' step per window in order, and keeps the MyMsg texts.
+''' </summary>
+Public Class Dialogs
+    Implements IDisposable
+
+    Public ReadOnly Texts As New List(Of String)
+    Private ReadOnly steps As Queue(Of Action(Of Form, Dialogs))
+    Private ReadOnly done As New HashSet(Of Form)
+    Private WithEvents timer As New Timer With {.Interval = 30}
+
+    Public Sub New(ParamArray steps() As Action(Of Form, Dialogs))
+        Me.steps = New Queue(Of Action(Of Form, Dialogs))(steps)
+        timer.Start()
+    End Sub
+
+    Private Sub timer_Tick(sender As Object, e As EventArgs) Handles timer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.Visible AndAlso f.Modal AndAlso f.GetType().Name <> "MessageBoxForm" AndAlso Not done.Contains(f) AndAlso steps.Count > 0 Then
+                done.Add(f)
+                steps.Dequeue()(f, Me)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>MyMsg: keeps the text and presses the button with this caption.</summary>
+    Public Shared Function Press(ByVal caption As String) As Action(Of Form, Dialogs)
+        Return Sub(f, d)
+                   d.Texts.Add(f.Controls.OfType(Of Label)().First().Text)
+                   f.Controls.OfType(Of Button)().First(Function(b) b.Text = caption).PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>The signature pad: draws a stroke and presses 확인.</summary>
+    Public Shared Function Sign() As Action(Of Form, Dialogs)
+        Return Sub(f, d)
+                   Dim pad = CType(f.GetType().GetField("pad", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Panel)
+                   Dim fire = Sub(name As String, x As Integer) pad.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(pad, {New MouseEventArgs(MouseButtons.Left, 1, x, 20, 0)})
+                   fire("OnMouseDown", 10)
+                   fire("OnMouseMove", 200)
+                   f.Controls.OfType(Of Button)().First(Function(b) b.Name = "btnOk").PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>The signature pad: presses 취소.</summary>
+    Public Shared Function Cancel() As Action(Of Form, Dialogs)
+        Return Sub(f, d) f.Controls.OfType(Of Button)().First(Function(b) b.Name = "btnCancel").PerformClick()
+    End Function
+
+    ''' <summary>The phrase picker: takes the first phrase.</summary>
+    Public Shared Function Pick() As Action(Of Form, Dialogs)
+        Return Sub(f, d) f.Controls.OfType(Of Button)().First(Function(b) b.Name = "btnOk").PerformClick()
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        timer.Dispose()
+    End Sub
+End Class

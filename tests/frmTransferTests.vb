@@ -204,7 +204,7 @@ Public Class frmTransferTests
 
     <Fact>
     Public Sub Phrases_are_picked_into_the_text_and_registered()
-        Using frm = Open("request", "03", "20261215", "12345", "20261205"), boxes As New MessageBoxes(), dialogs As New Dialogs("상용구 검색", Sub(f) Dialogs.Button(f, "btnOk").PerformClick())
+        Using frm = Open("request", "03", "20261215", "12345", "20261205"), boxes As New MessageBoxes(), dialogs As New Dialogs(Dialogs.Pick())
             frm.txtRequest.Text = "야간 발열 지속"
             frm.btnSeek0.PerformClick()
             Assert.Equal("야간 발열 지속" & vbLf & "협진 및 전과 요청드립니다.", frm.txtRequest.Text.Replace(vbCrLf, vbLf))
@@ -220,7 +220,7 @@ Public Class frmTransferTests
     <InlineData(False, "사인을 하셔야 저장 할 수 있습니다.!!")>
     Public Sub Save_with_EMRSIGN_asks_for_a_signature_and_keeps_its_key(sign As Boolean, message As String)
         Using frm = Open("request", "03", "20261215", "12345", "20261205", "1"), boxes As New MessageBoxes(),
-              dialogs As New Dialogs("서명", If(sign, AddressOf Dialogs.Sign, Sub(f) Dialogs.Button(f, "btnCancel").PerformClick()))
+              dialogs As New Dialogs(If(sign, Dialogs.Sign(), Dialogs.Cancel()))
             frm.cmbTo.Text = "02 외과"
             frm.txtRequest.Text = "전과 요청"
             frm.btnSave.PerformClick()
@@ -268,44 +268,4 @@ Public Class frmTransferTests
         pelnodexModCommon.modCommon.My_EXECUTE(pelnodexModCommon.modCommon.myCon, sql, pelnodexModCommon.modCommon.WSREC.DBDir)
     End Sub
 
-End Class
-
-''' <summary>
-''' Answers the modal window with the given title (a maker module's picker or signature pad) by running answer on it.
-''' </summary>
-Public Class Dialogs
-    Implements IDisposable
-
-    Private ReadOnly title As String
-    Private ReadOnly answer As Action(Of Form)
-    Private WithEvents timer As New Timer With {.Interval = 50}
-
-    Public Sub New(title As String, answer As Action(Of Form))
-        Me.title = title
-        Me.answer = answer
-        timer.Start()
-    End Sub
-
-    Private Sub timer_Tick(sender As Object, e As EventArgs) Handles timer.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.Text = title AndAlso f.Visible AndAlso f.Modal Then answer(f)
-        Next
-    End Sub
-
-    Public Shared Function Button(f As Form, name As String) As Button
-        Return CType(f.Controls.Find(name, True)(0), Button)
-    End Function
-
-    ''' <summary>Draws a stroke on the signature pad and accepts it.</summary>
-    Public Shared Sub Sign(f As Form)
-        Dim pad = f.Controls.OfType(Of Panel)().First()
-        Dim raise = Sub(name As String, x As Integer) GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(pad, {New MouseEventArgs(MouseButtons.Left, 1, x, 40, 0)})
-        raise("OnMouseDown", 20)
-        raise("OnMouseMove", 120)
-        Button(f, "btnOk").PerformClick()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        timer.Dispose()
-    End Sub
 End Class

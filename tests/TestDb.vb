@@ -28,6 +28,16 @@ Public Module TestDb
         myCon.ChangeDatabase(WSREC.DBDir)
     End Sub
 
+    ''' <summary>
+    ''' Fresh data, then the form the start makes of args, shown (Nothing when the start opens none).
+    ''' </summary>
+    Public Function Open(Of T As Form)(ParamArray args() As String) As T
+        Fresh()
+        Dim frm = CType(fentaDex.modStart.PrepareForm(args), T)
+        frm?.Show()
+        Return frm
+    End Function
+
     Public Function Scalar(ByVal sql As String) As String
         Return My_SELECT(myCon, sql, WSREC.DBDir).Rows(0)(0) & ""
     End Function
@@ -86,6 +96,13 @@ Public Module ControlEvents
         target.GetType().GetMethod(onMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {If(e, EventArgs.Empty)})
     End Sub
 
+End Module
+
+Public Module Grid
+    Public Sub RaiseCell(spread As FarPoint.Win.Spread.FpSpread, eventName As String, row As Integer, column As Integer)
+        Dim handler = CType(GetType(FarPoint.Win.Spread.FpSpread).GetField(eventName & "Event", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(spread), [Delegate])
+        handler.DynamicInvoke(spread, New FarPoint.Win.Spread.CellClickEventArgs(row, column, MouseButtons.Left, False, False))
+    End Sub
 End Module
 
 Public Module Printed

@@ -4,10 +4,7 @@ Imports Xunit
 Public Class frmChangeOrderDayTests
 
     Private Function Open(chart As String, ibymd As String) As frmChangeOrderDay
-        TestDb.Fresh()
-        Dim frm = CType(modStart.PrepareForm({"frmChangeOrderDay", chart, ibymd}), frmChangeOrderDay)
-        frm.Show()
-        Return frm
+        Return TestDb.Open(Of frmChangeOrderDay)("frmChangeOrderDay", chart, ibymd)
     End Function
 
     Private Sub ChooseKind(frm As frmChangeOrderDay, kind As String)

@@ -5,10 +5,7 @@ Imports Xunit
 Public Class frmCovidNatlSupportTests
 
     Private Function Open(ParamArray args() As String) As frmCovidNatlSupport
-        TestDb.Fresh()
-        Dim frm = CType(modStart.PrepareForm(args), frmCovidNatlSupport)
-        frm?.Show()
-        Return frm
+        Return TestDb.Open(Of frmCovidNatlSupport)(args)
     End Function
 
     Private Function CovidRows() As Integer
@@ -39,7 +36,7 @@ Public Class frmCovidNatlSupportTests
     Public Sub Drop_down_reloads_the_subjects()
         Using frm = Open("frmCovidNatlSupport", "10001", "20261120", "04", "20261215")
             modCommon.My_EXECUTE(modCommon.myCon, "INSERT INTO kt (kt_code, kt_myung) VALUES ('1604', '정신과')", modCommon.WSREC.DBDir)
-            frm.cmbKwamok.GetType().GetMethod("OnDropDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.cmbKwamok, {EventArgs.Empty})
+            ControlEvents.Raise(frm.cmbKwamok, "OnDropDown")
             Assert.Equal({"00 진료과", "01 내과", "02 외과", "03 신경과", "04 정신과", "80 한방내과"}, frm.cmbKwamok.Items.Cast(Of Object).Select(Function(x) x.ToString()))
         End Using
     End Sub

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports fentaDex
 Imports pelnodexModCommon.modCommon
 Imports Xunit
@@ -6,10 +5,7 @@ Imports Xunit
 Public Class frmExchangeTests
 
     Private Function Open(ParamArray args() As String) As frmExchange
-        TestDb.Fresh()
-        Dim frm = CType(modStart.PrepareForm({"frmExchange"}.Concat(args).ToArray()), frmExchange)
-        frm.Show()
-        Return frm
+        Return TestDb.Open(Of frmExchange)({"frmExchange"}.Concat(args).ToArray())
     End Function
 
     Private Sub DoubleClick(frm As frmExchange, row As Integer)
@@ -18,7 +14,7 @@ Public Class frmExchangeTests
 
     ''' <summary>A key pressed in box, as the keyboard raises it.</summary>
     Private Sub KeyDown(box As Control, key As Keys)
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyEventArgs(key)})
+        ControlEvents.Raise(box, "OnKeyDown", New KeyEventArgs(key))
     End Sub
 
     Private Sub SetBed(frm As frmExchange, dong As String, sil As String, bed As String)
@@ -270,9 +266,3 @@ End Class
 ''' <summary>
 ''' Raises a grid's cell event (CellClick, CellDoubleClick) for a left click on row and column, as the mouse does.
 ''' </summary>
-Public Module Grid
-    Public Sub RaiseCell(spread As FarPoint.Win.Spread.FpSpread, eventName As String, row As Integer, column As Integer)
-        Dim handler = CType(GetType(FarPoint.Win.Spread.FpSpread).GetField(eventName & "Event", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(spread), [Delegate])
-        handler.DynamicInvoke(spread, New FarPoint.Win.Spread.CellClickEventArgs(row, column, MouseButtons.Left, False, False))
-    End Sub
-End Module

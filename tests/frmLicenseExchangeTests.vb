@@ -4,10 +4,7 @@ Imports Xunit
 Public Class frmLicenseExchangeTests
 
     Private Function Open(ParamArray args() As String) As frmLicenseExchange
-        TestDb.Fresh()
-        Dim frm = CType(modStart.PrepareForm(args), frmLicenseExchange)
-        frm.Show()
-        Return frm
+        Return TestDb.Open(Of frmLicenseExchange)(args)
     End Function
 
     <Fact>

@@ -27,7 +27,7 @@ Public Class frmSpecifyPeriodTests
         Application.DoEvents()
         Dim grid = frm.spr.Controls.OfType(Of DataGridView)().First()
         Dim column = frm.spr.Sheets(0).Columns("특정변경").Index
-        grid.GetType().GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(column, row)})
+        ControlEvents.Raise(grid, "OnCellContentClick", New DataGridViewCellEventArgs(column, row))
     End Sub
 
     ''' <summary>

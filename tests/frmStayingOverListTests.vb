@@ -5,9 +5,7 @@ Imports Xunit
 Public Class frmStayingOverListTests
 
     Private Function Open(fromYmd As String, toYmd As String) As frmStayingOverList
-        TestDb.Fresh()
-        Dim frm = CType(modStart.PrepareForm({"frmStayingOverList"}), frmStayingOverList)
-        frm.Show()
+        Dim frm = TestDb.Open(Of frmStayingOverList)("frmStayingOverList")
         frm.dt_sYmd.Text = fromYmd
         frm.dt_eYmd.Text = toYmd
         Return frm

@@ -5,16 +5,12 @@ Imports Xunit
 Public Class frmStayingOverTests
 
     Private Function Open(ParamArray args() As String) As frmStayingOver
-        TestDb.Fresh()
-        Dim frm = CType(modStart.PrepareForm(args), frmStayingOver)
-        frm.Show()
-        Return frm
+        Return TestDb.Open(Of frmStayingOver)(args)
     End Function
 
     ''' <summary>Clicks (CellClick) or double-clicks (CellDoubleClick) a row of a spread as the user would.</summary>
     Private Shared Sub ClickRow(ByVal spread As FarPoint.Win.Spread.FpSpread, ByVal eventName As String, ByVal row As Integer)
-        Dim handler = CType(GetType(FarPoint.Win.Spread.FpSpread).GetField(eventName & "Event", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(spread), EventHandler(Of FarPoint.Win.Spread.CellClickEventArgs))
-        handler(spread, New FarPoint.Win.Spread.CellClickEventArgs(row, 1, MouseButtons.Left, False, False))
+        Grid.RaiseCell(spread, eventName, row, 1)
     End Sub
 
     Private Shared Sub SetLeave(ByVal frm As frmStayingOver, ByVal overnight As Boolean, ByVal sYmdHms As String, ByVal eYmdHms As String)

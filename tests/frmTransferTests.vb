@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports fentaDex
 Imports Xunit
 
@@ -6,10 +5,7 @@ Public Class frmTransferTests
 
     ''' <summary>Opens the form as the start does: side, office, date, then chart, admission and EMRSIGN.</summary>
     Private Function Open(ParamArray args() As String) As frmTransfer
-        TestDb.Fresh()
-        Dim frm = CType(modStart.PrepareForm({"frmTransfer"}.Concat(args).ToArray()), frmTransfer)
-        frm.Show()
-        Return frm
+        Return TestDb.Open(Of frmTransfer)({"frmTransfer"}.Concat(args).ToArray())
     End Function
 
     Private Sub Click(spread As FarPoint.Win.Spread.FpSpread, row As Integer, column As Integer)

@@ -118,7 +118,9 @@ Module modStart
             Case "frmChangeOrderDay"
                 Dim frm As New frmChangeOrderDay
                 frm.Environment_Setting()
-                If FillHeader(frm, a(1), a(2), Format(Now, "yyyyMMdd")) Is Nothing Then Return Nothing
+                Dim jinchal As String = FillHeader(frm, a(1), a(2), Format(Now, "yyyyMMdd"))
+                If jinchal Is Nothing Then Return Nothing
+                frm.com_Jinchal.SelectedValue = jinchal
                 frm.mUsrR = SignedInUser
                 Return frm
             Case "frmStayingOverList"
@@ -133,7 +135,8 @@ Module modStart
                 If a(4) <> "" Then frm.CurrentDate = Date.ParseExact(a(4), "yyyyMMdd", Nothing)
                 frm.Environment_Setting()
                 Dim jinchal As String = FillHeader(frm, a(1), a(2), Format(frm.CurrentDate, "yyyyMMdd"))
-                If jinchal IsNot Nothing Then frm.com_Jinchal.SelectedValue = jinchal
+                If jinchal Is Nothing Then Return Nothing
+                frm.com_Jinchal.SelectedValue = jinchal
                 Return frm
             Case "frmCovidNatlSupport"
                 Dim frm As New frmCovidNatlSupport

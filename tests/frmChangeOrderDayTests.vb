@@ -20,6 +20,9 @@ Public Class frmChangeOrderDayTests
             Assert.Equal("02", frm.com_TermIndex.SelectedValue)
             Assert.Equal("월요일", frm.com_TermIndex.Text)
         End Using
+        Using frm = Open("12345", "20261205")
+            Assert.Equal("03", frm.com_Jinchal.SelectedValue)
+        End Using
     End Sub
 
     <Theory>

@@ -49,6 +49,7 @@ Public Class frmDischargeTests
             Assert.Equal("심사과에서 퇴원처리 진행중입니다.", frm.LabelX7.Text)
             Assert.False(frm.dt_TYmd.Enabled)
         End Using
+        Assert.Null(modStart.PrepareForm({"frmDischarge", "99999", "20261120", "1", "20261215"}))
     End Sub
 
     <Fact>

@@ -1566,7 +1566,7 @@ ErrHandler:
             ' A two-digit numeric value is treated as a doctor code and replaced by that doctor's
             ' name as of the leave start date. Anything else is kept as text.
             If IsNumeric(.Doctor) = True AndAlso .Doctor.Length = 2 Then
-                .Doctor = jinchalMyungSeek(.Doctor, .Symd, "")
+                .Doctor = doctorNameSeek(.Doctor, .Symd)
             End If
             .Nurse = Trim(dR("sol_nurse") & "")
             .Damdang = Trim(dR("sol_damdang") & "")
@@ -1638,7 +1638,7 @@ ErrHandler:
 
     ''' <summary>
     ''' Returns the id of a leave row starting on Ymd whose sol_dc is not '1', or 0. If several
-    ''' match, the first one returned wins.
+    ''' match, the newest (highest id) wins.
     ''' </summary>
     Public Function solAutoSeek(ByVal Chart As String, ByVal Ibymd As String, ByVal Ymd As String) As Double
 
@@ -1655,7 +1655,7 @@ ErrHandler:
         If dT.Rows.Count = 0 Then
             solAutoSeek = 0
         Else
-            solAutoSeek = dT.Rows(0).Item("sol_auto")
+            solAutoSeek = dT.Compute("MAX(sol_auto)", "")
         End If
 
         dT = Nothing

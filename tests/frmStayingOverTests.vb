@@ -185,6 +185,20 @@ Public Class frmStayingOverTests
     End Sub
 
     <Fact>
+    Public Sub A_second_outing_on_the_same_day_is_saved_again_under_its_own_row()
+        TestDb.Fresh()
+        Using dialogs As New Dialogs(Dialogs.Press("새로작성")), boxes As New MessageBoxes()
+            Using frm = CType(modStart.PrepareForm({"frmStayingOver", "10001", "20261120", "20261210"}), frmStayingOver)
+                frm.Show()
+                SetLeave(frm, False, "2026-12-10 18:00:00", "2026-12-10 20:00:00")
+                frm.btnPrint.PerformClick()
+                frm.btn_mSave.PerformClick()
+            End Using
+        End Using
+        Assert.Equal("130000|1;180000|0", TestDb.Scalar("SELECT GROUP_CONCAT(CONCAT_WS('|', sol_stime, sol_check) ORDER BY sol_auto SEPARATOR ';') FROM stayoverlist WHERE sol_chart = '10001' AND sol_symd = '20261210'"))
+    End Sub
+
+    <Fact>
     Public Sub Cancel_starts_a_new_leave_for_the_same_patient()
         Using frm = Open("frmStayingOver", "10002", "20261201", "20261215"), boxes As New MessageBoxes()
             frm.btnCancel.PerformClick()
@@ -203,13 +217,14 @@ Public Class frmStayingOverTests
     <InlineData(True, "2")>
     Public Sub A_return_date_marks_the_leave_returned_or_discharged(discharged As Boolean, check As String)
         Using frm = Open("frmStayingOver", "10002", "20261201", "20261215"), boxes As New MessageBoxes()
+            Assert.Equal("02", frm.com_Doctor.SelectedValue)
             If discharged Then frm.chk퇴원.Checked = True Else frm.chk귀원.Checked = True
             frm.dt_RYmd.Value = #2026-12-15#
             frm.dt_RTime.Text = "16:00:00"
             frm.btn_mSave.PerformClick()
             Assert.Empty(boxes.Texts)
         End Using
-        Assert.Equal(check & "|20261215|160000", TestDb.Scalar("SELECT CONCAT_WS('|', sol_check, sol_rymd, sol_rtime) FROM stayoverlist WHERE sol_auto = 3"))
+        Assert.Equal(check & "|20261215|160000|이민호", TestDb.Scalar("SELECT CONCAT_WS('|', sol_check, sol_rymd, sol_rtime, sol_doctor) FROM stayoverlist WHERE sol_auto = 3"))
     End Sub
 
     <Fact>

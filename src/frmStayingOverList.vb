@@ -114,16 +114,16 @@ And sol_symd <= '{1}' "
                 m_staionRec.indexName = Trim(dtList.Rows(liRow)("index_name") & "")
                 m_staionRec.checkName = Trim(dtList.Rows(liRow)("check_name") & "")
 
-                If Trim(m_staionRec.Check) = "1" Then
+                If Trim(m_staionRec.Check) >= "1" Then
                     ' Stored dates and times are numeric digit strings, e.g. 20170801 becomes
                     ' "2017-08-01" and 93000 becomes "09:30:00".
                     dtStartYmdTime = CDate(Format(myVal(m_staionRec.Symd), "0000-00-00") &
                                             " " & Format(myVal(m_staionRec.sTime), "00:00:00"))
                     dtEndYmdTime = CDate(Format(myVal(m_staionRec.Rymd), "0000-00-00") &
                                             " " & Format(myVal(m_staionRec.rTime), "00:00:00"))
-                    ' Duration is computed only for check value "1". Example: from 20170801 093000
-                    ' to 20170802 110000 is 1530 minutes, which gives 25 hours and 30 minutes and
-                    ' shows as "25:30".
+                    ' Duration is computed for every row that shows a return date (check "1" or later).
+                    ' Example: from 20170801 093000 to 20170802 110000 is 1530 minutes, which gives
+                    ' 25 hours and 30 minutes and shows as "25:30".
                     DifTotalMinutes = DateDiff("n", dtStartYmdTime, dtEndYmdTime)
                     DifHour = DifTotalMinutes \ 60
                     difMinute = DifTotalMinutes Mod 60

@@ -20,9 +20,12 @@ Public Class frmStayingOverListTests
     <Fact>
     Public Sub Search_lists_the_leaves_of_the_period()
         Using frm = Open("2026-12-01", "2026-12-15")
+            pelnodexModCommon.modCommon.My_EXECUTE(pelnodexModCommon.modCommon.myCon, "INSERT INTO stayoverlist (sol_itauto, sol_index, sol_check, sol_chart, sol_ibymd, sol_symd, sol_stime, sol_rymd, sol_rtime) VALUES (2, '0', '2', '10002', '20261201', '20261214', '140000', '20261214', '160000')")
             frm.btn_mSearch.PerformClick()
-            Assert.Equal("10002,12345,10001,10002", Charts(frm))
+            Assert.Equal("10002,12345,10001,10002,10002", Charts(frm))
             With frm.spr_StayingOver.ActiveSheet
+                Assert.Equal("퇴원", .Cells(4, .Columns("상태").Index).Value)
+                Assert.Equal("2:00", .Cells(4, .Columns("소요시간").Index).Value)
                 Assert.Equal("외박", .Cells(3, .Columns("외출외박").Index).Value)
                 Assert.Equal("...", .Cells(3, .Columns("상태").Index).Value)
                 Assert.Equal("귀원", .Cells(1, .Columns("상태").Index).Value)

@@ -186,14 +186,10 @@ Public Class frmStayingOverTests
 
     <Fact>
     Public Sub A_second_outing_on_the_same_day_is_saved_again_under_its_own_row()
-        TestDb.Fresh()
-        Using dialogs As New Dialogs(Dialogs.Press("새로작성")), boxes As New MessageBoxes()
-            Using frm = CType(modStart.PrepareForm({"frmStayingOver", "10001", "20261120", "20261210"}), frmStayingOver)
-                frm.Show()
-                SetLeave(frm, False, "2026-12-10 18:00:00", "2026-12-10 20:00:00")
-                frm.btnPrint.PerformClick()
-                frm.btn_mSave.PerformClick()
-            End Using
+        Using dialogs As New Dialogs(Dialogs.Press("새로작성")), boxes As New MessageBoxes(), frm = Open("frmStayingOver", "10001", "20261120", "20261210")
+            SetLeave(frm, False, "2026-12-10 18:00:00", "2026-12-10 20:00:00")
+            frm.btnPrint.PerformClick()
+            frm.btn_mSave.PerformClick()
         End Using
         Assert.Equal("130000|1;180000|0", TestDb.Scalar("SELECT GROUP_CONCAT(CONCAT_WS('|', sol_stime, sol_check) ORDER BY sol_auto SEPARATOR ';') FROM stayoverlist WHERE sol_chart = '10001' AND sol_symd = '20261210'"))
     End Sub

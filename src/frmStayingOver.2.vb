@@ -309,7 +309,7 @@ Partial Public Class frmStayingOver
                 If Trim(nsolR.Index) = "1" Then .Cells(i, 2).ForeColor = Color.Blue
 
                 .Cells(i, 3).Text = stayCheckNameSeek(nsolR.Check)
-                If Trim(nsolR.Check) >= "1" Then .Cells(i, 2).ForeColor = Color.Red
+                If Trim(nsolR.Check) >= "1" Then .Cells(i, 3).ForeColor = Color.Red
 
                 .Cells(i, 4).Text = Format(myVal(nsolR.Symd), "0000-00-00") & " " & Format(myVal(nsolR.sTime), "00:00:00")
 
@@ -388,7 +388,7 @@ Partial Public Class frmStayingOver
     End Sub
 
     Private Sub com_GuardianName_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles com_GuardianName.DropDown
-        stayComboSet(com_GuardianName, "sol_guardianname", " sol_chart  = '" & txt_chart.Text & "' AND sol_guardianname <> '' ")
+        stayComboSet(com_GuardianName, "sol_guardianname", " sol_chart  = @chart AND sol_guardianname <> '' ", txt_chart.Text)
     End Sub
 
     Private Sub com_Relation_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles com_Relation.DropDown
@@ -396,11 +396,11 @@ Partial Public Class frmStayingOver
     End Sub
 
     Private Sub com_Htel_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles com_Htel.DropDown
-        stayComboSet(com_Htel, "sol_tel", " sol_chart  = '" & txt_chart.Text & "' AND sol_tel <> '' ")
+        stayComboSet(com_Htel, "sol_tel", " sol_chart  = @chart AND sol_tel <> '' ", txt_chart.Text)
     End Sub
 
     Private Sub com_Stel_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles com_Stel.DropDown
-        stayComboSet(com_Stel, "sol_hptel", " sol_chart  = '" & txt_chart.Text & "' AND sol_hptel <> '' ")
+        stayComboSet(com_Stel, "sol_hptel", " sol_chart  = @chart AND sol_hptel <> '' ", txt_chart.Text)
     End Sub
 
     Sub mNew()
@@ -485,8 +485,11 @@ Partial Public Class frmStayingOver
 
             spr_StayingOver.Sheets(0).Protect = False
 
-            spr_StayingOver.SaveExcel(oStream, FarPoint.Excel.ExcelSaveFlags.SaveAsFiltered Or FarPoint.Excel.ExcelSaveFlags.DataOnly)
-            oStream.Close()
+            Try
+                spr_StayingOver.SaveExcel(oStream, FarPoint.Excel.ExcelSaveFlags.SaveAsFiltered Or FarPoint.Excel.ExcelSaveFlags.DataOnly)
+            Finally
+                oStream.Close()
+            End Try
         End If
 
         strTmpClip = Nothing

@@ -28,7 +28,7 @@ Partial Public Class frmStayingOver
     ''' whereStr, skipping rows whose sol_dc is '1'. FieldName and whereStr go straight into the SQL
     ''' text.
     ''' </summary>
-    Private Sub stayComboSet(ByVal cmbObj As Object, ByVal FieldName As String, ByVal whereStr As String)
+    Private Sub stayComboSet(ByVal cmbObj As Object, ByVal FieldName As String, ByVal whereStr As String, Optional ByVal chart As String = "")
         Dim myTable As DataTable
         Dim dRow As DataRow
         Dim sqlStr As String
@@ -42,7 +42,7 @@ Partial Public Class frmStayingOver
         sqlStr = sqlStr & vbLf & "  AND sol_dc <> '1' "
         sqlStr = sqlStr & vbLf & "ORDER BY sol_guardianname ASC "
 
-        myTable = My_SELECT(myCon, sqlStr, WSREC.DBDir)
+        myTable = ParamSelect(myCon, WSREC.DBDir, sqlStr, "@chart", chart)
         If myTable.Rows.Count > 0 Then
             For Each dRow In myTable.Rows
                 cmbObj.Items.Add(dRow.Item("field"))

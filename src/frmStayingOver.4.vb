@@ -172,7 +172,7 @@ Partial Public Class frmStayingOver
         sql = sql & vbLf & " '', '', '" & CurrentUser.ID & "' ) "
         My_EXECUTE(myCon, sql, WSREC.DBDir)
 
-        jrInsert = False
+        jrInsert = True
     End Function
 
     Private Function jrExistSeek(ByVal jdbName As String, ByVal jrTbl As String, ByVal ddTbl As String, ByVal Saup As String, ByVal Weibgu As String, ByVal Chart As String, ByVal Ymd As String, Optional ByVal notStay As Boolean = False) As Boolean

@@ -21,7 +21,7 @@ Namespace pelnodexModCommon
         ''' <summary>
         ''' Runs a parameterised SELECT; args are "@name", value pairs.
         ''' </summary>
-        Friend Function ParamSelect(ByVal con As MySqlConnection, ByVal db As String, ByVal sql As String, ByVal ParamArray args() As Object) As DataTable
+        Public Function ParamSelect(ByVal con As MySqlConnection, ByVal db As String, ByVal sql As String, ByVal ParamArray args() As Object) As DataTable
             Dim table As New DataTable
             Using cmd As MySqlCommand = NewCommand(con, db, sql, args), adapter As New MySqlDataAdapter(cmd)
                 adapter.Fill(table)

@@ -152,7 +152,7 @@ Public Class frmCovidNatlSupport
         dt = Nothing
     End Sub
 
-    Private Function covidExist(ByVal Chart As String, ByVal Ibymd As String, ByVal Yuhyung As String, ByVal Ymd As String) As Boolean
+    Private Function covidExist(ByVal Chart As String, ByVal Ibymd As String, ByVal Yuhyung As String, ByVal Ymd As String, ByVal Eymd As String) As Boolean
         Dim exist As Boolean
         Dim dt As DataTable
         Dim Query As String
@@ -161,7 +161,7 @@ Public Class frmCovidNatlSupport
         Query = Query & " WHERE ch_chart = '" & sqlValue(Chart) & "' "
         Query = Query & " AND ch_ibymd = '" & sqlValue(Ibymd) & "' "
         Query = Query & " AND ch_yuhyung = '" & sqlValue(Yuhyung) & "' "
-        Query = Query & " AND ch_startymd <= '" & sqlValue(Ymd) & "' "
+        Query = Query & " AND ( '" & sqlValue(Eymd) & "' = '' OR ch_startymd <= '" & sqlValue(Eymd) & "' ) "
         Query = Query & " AND ( ch_endymd = '' OR ch_endymd >= '" & sqlValue(Ymd) & "' ) "
         Query &= " AND ch_jabo = '3' "
         Query &= " AND ch_etc7 IN ( 'Z002', 'Z009' ) "
@@ -244,9 +244,9 @@ Public Class frmCovidNatlSupport
             .Etc9 = "0" '전송 완료번호 클리어
             .inUser = modCommon.USERNAME
 
-            ' Only the start date is tested against existing Z002/Z009 records. An open record
-            ' with an empty end counts as still covering it.
-            If covidExist(.Chart, .AdmissionDate, .SpecialCategory, .Startymd) = True Then
+            ' The new period is tested for overlap with existing Z002/Z009 records. An empty end,
+            ' on either side, counts as open-ended.
+            If covidExist(.Chart, .AdmissionDate, .SpecialCategory, .Startymd, .Endymd) = True Then
                 MsgBox("코로나19 국비지원으로 등록된 자료가 있습니다.!!", MsgBoxStyle.Information, "예 시 시 스 템 (주)")
                 Return False
             End If

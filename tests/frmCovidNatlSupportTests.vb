@@ -78,6 +78,7 @@ Public Class frmCovidNatlSupportTests
     <InlineData("2026-12-15", "2026-12-15", "00", "Z002", "과목을 선택하세요.!!")>
     <InlineData("2026-12-15", "2026-12-15", "01", "", "특정기호를 선택하세요.!!")>
     <InlineData("2026-11-28", "2026-12-15", "01", "Z009", "코로나19 국비지원으로 등록된 자료가 있습니다.!!")>
+    <InlineData("2026-11-21", "2026-12-15", "01", "Z002", "코로나19 국비지원으로 등록된 자료가 있습니다.!!")>
     Public Sub Register_checks_the_input(startDate As String, endDate As String, kwamok As String, vCode As String, message As String)
         Using frm = Open("frmCovidNatlSupport", "10001", "20261120", "04", "20261215"), boxes As New MessageBoxes()
             Dim before = CovidRows()

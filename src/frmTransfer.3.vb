@@ -453,7 +453,7 @@ Partial Public Class frmTransfer
 
         With sprList1.ActiveSheet
             If .RowCount = 0 Or e.Row < 0 Then Exit Sub
-            SpreadSort(sprList0, e)
+            SpreadSort(sprList1, e)
 
             If TypeOf .Cells(e.Row, 0).Tag Is bshRecord Then
 

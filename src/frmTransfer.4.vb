@@ -324,6 +324,8 @@ WHERE it_auto = {itAuto}"
 
         My_EXECUTE(myCon, SQL, WSREC.DBDir)
 
+        ItJinchalUpdate(CurrentBshRecord.itAuto)
+
         transferClear(False)
 
     End Sub

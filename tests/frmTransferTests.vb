@@ -154,6 +154,7 @@ Public Class frmTransferTests
             Assert.Equal({"전과(Transfer) 기록을 삭제하시겠습니까?"}, boxes.Texts)
             Assert.Equal("0", Scalar("SELECT COUNT(*) FROM bsh WHERE bsh_chart = '10009' AND bsh_ymd = '20261005'"))
             Assert.Equal("1|admin", Scalar("SELECT CONCAT_WS('|', bsh_dc, bsh_dcuser) FROM bshlog WHERE bsh_chart = '10009'"))
+            Assert.Equal("02", Scalar("SELECT it_jinchal FROM it WHERE it_chart = '10009'"))
             Assert.Equal("01", Scalar("SELECT ad_jinchal FROM addorder WHERE ad_index = '31' AND ad_message LIKE '%전과를 취소하였습니다.!!'"))
             Assert.Equal("", Charts(frm))
         End Using

@@ -21,9 +21,9 @@ Public Class frmLicenseExchange
         kindComboSet()
         ' Nurse and social worker kinds force the new kind to baseKind; every other case starts
         ' from the current kind.
-        Select Case baseKind
+        Select Case Trim(baseKind)
             Case "6", "7"
-                cmbKind.Text = baseKind & " " & kindNameSeek(baseKind)
+                cmbKind.Text = Trim(baseKind) & " " & kindNameSeek(baseKind)
             Case Else
                 cmbKind.Text = Kind & " " & kindNameSeek(Kind)
         End Select

@@ -15,7 +15,8 @@ Public Class frmLicenseExchangeTests
             Assert.Equal(3, frm.cmbKind.Items.Count)
             Assert.Equal("1 의사", frm.cmbKind.Text)
         End Using
-        Using frm = Open("frmLicenseExchange", "6", "2222222222", "6", "20261215")
+        Using frm = Open("frmLicenseExchange", "1", "2222222222", " 6", "20261215")
+            Assert.Equal("6 간호사", frm.cmbKind.Text)
             Dim nurses = CInt(TestDb.Scalar("SELECT COUNT(*) FROM employee WHERE emp_bcode = '30' AND emp_ymd <= '20261215' AND emp_eymd >= '20261215'"))
             Assert.Equal(nurses, frm.cmbMeonheo.Items.Count)
             Assert.False(frm.cmbKind.Enabled)

@@ -225,7 +225,8 @@ And sol_symd <= '{1}' "
 
         If PrintDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' PrintInfo is attached only after the dialog is confirmed, so a cancel prints
-            ' nothing.
+            ' nothing; it prints on the printer chosen there.
+            MyInfo.Printer = PrintDialog1.PrinterSettings.PrinterName
             Me.spr_StayingOver.Sheets(0).PrintInfo = MyInfo
             Me.spr_StayingOver.PrintSheet(0)
         End If
@@ -247,7 +248,7 @@ And sol_symd <= '{1}' "
 
         SpreadExcelSave.Title = "외출외박리스트 엑셀저장"
         SpreadExcelSave.FileName = "외출외박리스트" ' 파일이름
-        SpreadExcelSave.Filter = "Excel Files (*.xls)|*.xls"
+        SpreadExcelSave.Filter = "Excel Files (*.xlsx)|*.xlsx"
         SpreadExcelSave.FilterIndex = 2
         SpreadExcelSave.RestoreDirectory = True
 
@@ -256,8 +257,11 @@ And sol_symd <= '{1}' "
             Dim MyStream As System.IO.Stream
             MyStream = SpreadExcelSave.OpenFile
             spr_StayingOver.Sheets(0).Protect = False
-            spr_StayingOver.SaveExcel(MyStream, FarPoint.Excel.ExcelSaveFlags.SaveAsFiltered Or FarPoint.Excel.ExcelSaveFlags.UseOOXMLFormat)
-            MyStream.Close()
+            Try
+                spr_StayingOver.SaveExcel(MyStream, FarPoint.Excel.ExcelSaveFlags.SaveAsFiltered Or FarPoint.Excel.ExcelSaveFlags.UseOOXMLFormat)
+            Finally
+                MyStream.Close()
+            End Try
         End If
     End Sub
 

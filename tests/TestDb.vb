@@ -127,6 +127,14 @@ Public Module Printed
         Return ""
     End Function
 
+    ''' <summary>The number of jobs that CUPS has taken for the printer, done or not.</summary>
+    Public Function Jobs(ByVal printer As String) As Integer
+        Dim p = Process.Start(New ProcessStartInfo("lpstat", "-W all -o " & printer) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim text = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return text.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+    End Function
+
 End Module
 
 ''' <summary>

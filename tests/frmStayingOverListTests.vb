@@ -70,10 +70,24 @@ Public Class frmStayingOverListTests
     End Sub
 
     <Fact>
+    Public Sub Print_goes_to_the_printer_chosen_in_the_dialog()
+        Dim choosePDF2 = Sub(f As Form, d As Dialogs)
+                             f.Controls.OfType(Of GroupBox)().SelectMany(Function(g) g.Controls.OfType(Of ComboBox)()).First().Text = "PDF2"
+                             f.AcceptButton.PerformClick()
+                         End Sub
+        Using frm = Open("2026-12-01", "2026-12-15"), dialog As New Dialogs(choosePDF2)
+            frm.btn_mSearch.PerformClick()
+            Dim before = Printed.Jobs("PDF2")
+            frm.btn_mPrint.PerformClick()
+            Assert.Equal(before + 1, Printed.Jobs("PDF2"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Excel_saves_the_rows_to_the_chosen_file()
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "stayoverlist-test.xls")
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "stayoverlist-test.xlsx")
         IO.File.Delete(file)
-        Using frm = Open("2026-12-01", "2026-12-15"), boxes As New MessageBoxes() With {.FileName = file}
+        Using frm = Open("2026-12-01", "2026-12-15"), boxes As New MessageBoxes() With {.FileName = IO.Path.ChangeExtension(file, Nothing)}
             frm.btn_mSearch.PerformClick()
             frm.btn_mExcel.PerformClick()
         End Using

@@ -23,6 +23,8 @@ Namespace Global.FarPoint.Win.Spread
         Public Property Header As String = ""
         Public Property Margin As New PrintMargin()
         Public Property Orientation As PrintOrientation = PrintOrientation.Auto
+        ' The printer's name; "" prints on the default printer.
+        Public Property Printer As String = ""
         Public Property PrintType As PrintType = PrintType.All
         Public Property ShowGrid As Boolean = True
         Public Property ShowRowHeader As PrintHeader = PrintHeader.Show
@@ -89,6 +91,7 @@ Namespace Global.FarPoint.Win.Spread
         Friend Shared Function CreateDocument(sheet As SheetView, font As Font) As PrintDocument
             Dim p As New SheetPrinter(sheet, font)
             Dim doc As New PrintDocument() With {.DocumentName = sheet.SheetName}
+            If p._info.Printer <> "" Then doc.PrinterSettings.PrinterName = p._info.Printer
             Select Case p._info.Orientation
                 Case PrintOrientation.Landscape : doc.DefaultPageSettings.Landscape = True
                 Case PrintOrientation.Portrait : doc.DefaultPageSettings.Landscape = False

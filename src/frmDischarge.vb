@@ -607,7 +607,7 @@ AND it_tedaegi = '2'"
         Dim dt As New DataTable
         Dim chartNo = txt_chart.Text
         Dim sql = "SELECT jsd_chart, jsd_suname,  jsd_jinchal, jsd_ymd, jsd_time, jsd_chk FROM jsd
-            WHERE jsd_chart = '@Chart'
+            WHERE jsd_chart = @Chart
             AND jsd_gubun = '2' AND jsd_chk  IN ('11','12','13') "
 
 

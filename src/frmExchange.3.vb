@@ -56,7 +56,7 @@ Partial Public Class frmExchange
         tJinchal = Microsoft.VisualBasic.Left(cmbJinchal.Text, 2)
         tTime = Format(dtpTime.Value, "HHmm")
         tSayu = Trim(txtSayu.Text)
-        tIbymd = Replace(dtpIbymd.Value, "-", "")
+        tIbymd = Format(dtpIbymd.Value, "yyyyMMdd")
         tTeymd = Replace(dtpTeymd.Text, "-", "")
         If chkNotDeferBed.Visible = True Then
             tDeferBed = If(chkNotDeferBed.Checked, "1", "0")

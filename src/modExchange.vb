@@ -24,7 +24,7 @@ Module modExchange
 
 #Region "Declare SubFunctions" '#########################################################################################
 
-    Public Declare Function timeGetTime Lib "winmm.dll" () As Long
+    Public Declare Function timeGetTime Lib "winmm.dll" () As UInteger
 
 #End Region
 
@@ -402,7 +402,7 @@ Module modExchange
         Dim sDic As Dictionary(Of String, String)
         Dim checkYmd As String = Date.Now.ToString("yyyyMMdd")
 
-        If TypeOf ComObj Is ComboBox = Nothing Or TypeOf ComObj Is DevComponents.DotNetBar.Controls.ComboBoxEx = Nothing Then Exit Sub
+        If TypeOf ComObj Is ComboBox = Nothing And TypeOf ComObj Is DevComponents.DotNetBar.Controls.ComboBoxEx = Nothing Then Exit Sub
 
         sSql = " SELECT DISTINCT doctor_code, doctor_myung "
         sSql &= " FROM doctor "
@@ -529,7 +529,7 @@ Module modExchange
         sSql &= vbLf & "       , bsh_etc9, bsh_etc10 ) "
         sSql &= vbLf & " VALUES ( "
         sSql = String.Format("{0}{1}          NULL, DATE_FORMAT(now(),'%Y%m%d%H%i%s'), '{2}', {3}, {4}, '{5}', '{6}', '{7}'", sSql, vbLf, SqlText(COMNAME), bshR.Auto, bshR.itAuto, SqlText(bshR.Chart), SqlText(bshR.AdmissionDate), SqlText(bshR.Ymd))
-        sSql &= vbLf & "       , '" & SqlText(bshR.bsCode) & "', '" & SqlText(bshR.Etc1) & "', '" & SqlText(bshR.Etc2) & "', '" & SqlText(bshR.Etc3) & "', '" & SqlText(bshR.Jinchal) & "', '" & SqlText(bshR.Time) & "', '', '0', DATE_FORMAT(now(),'%Y%m%d%H%i%s'), '', '', '" & SqlText(nUser) & "'"
+        sSql &= vbLf & "       , '" & SqlText(bshR.bsCode) & "', '" & SqlText(bshR.Etc1) & "', '" & SqlText(bshR.Etc2) & "', '" & SqlText(bshR.Etc3) & "', '" & SqlText(bshR.Jinchal) & "', '" & SqlText(bshR.Time) & "', '" & SqlText(bshR.Sayu) & "', '0', DATE_FORMAT(now(),'%Y%m%d%H%i%s'), '', '', '" & SqlText(nUser) & "'"
         sSql &= vbLf & "       , '', '', NULL, NULL, NULL, '', '', '', '" & SqlText(logIndex) & "', '" & SqlText(bshR.Etc5) & "', '" & SqlText(bshR.Gubun) & "', '" & SqlText(bshR.fromJinchal) & "'"
         sSql &= vbLf & "       , '" & SqlText(bshR.fromBsCode) & "',  '" & SqlText(bshR.Status) & "', '" & SqlText(bshR.Request) & "', '" & SqlText(bshR.Reply) & "', '" & SqlText(bshR.reqDate) & "', '" & SqlText(bshR.repDate) & "'"
         sSql &= vbLf & "       , '" & SqlText(bshR.reqUser) & "', '" & SqlText(bshR.repUser) & "', NULL, NULL, '" & SqlText(bshR.reqCert) & "', '" & SqlText(bshR.repCert) & "', '" & SqlText(bshR.Etc6) & "', '" & SqlText(bshR.Etc7) & "'"
@@ -1509,14 +1509,15 @@ Module modExchange
 
     End Function
 
-    Public Function BLOBRead(ByVal imgObj As Object, ByVal sField As DataColumn, ByVal imageFile As String) As Boolean
+    Public Function BLOBRead(ByVal imgObj As Object, ByVal sField As Object, ByVal imageFile As String) As Boolean
 
         Dim stream As New IO.MemoryStream
 
         If IsDBNull(sField) Then Return False
 
         On Error GoTo ErrHandler
-        Dim by As Byte = CByte(sField.ToString)
+        Dim by As Byte() = sField
+        stream = New IO.MemoryStream(by)
         imgObj.Image = System.Drawing.Image.FromStream(stream)   '' Image Show
         stream = Nothing
         BLOBRead = True

@@ -117,10 +117,7 @@ Public Module Printed
                 Where(Function(f) IO.File.GetLastWriteTime(f) >= since).FirstOrDefault()
             If pdf IsNot Nothing Then
                 Threading.Thread.Sleep(1000)
-                Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                Dim text = p.StandardOutput.ReadToEnd()
-                p.WaitForExit()
-                Return text
+                Return Output("pdftotext", "-layout """ & pdf & """ -")
             End If
             Threading.Thread.Sleep(500)
         Next
@@ -129,10 +126,15 @@ Public Module Printed
 
     ''' <summary>The number of jobs that CUPS has taken for the printer, done or not.</summary>
     Public Function Jobs(ByVal printer As String) As Integer
-        Dim p = Process.Start(New ProcessStartInfo("lpstat", "-W all -o " & printer) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Return Output("lpstat", "-W all -o " & printer).Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+    End Function
+
+    ''' <summary>What the command writes to standard output.</summary>
+    Private Function Output(ByVal command As String, ByVal arguments As String) As String
+        Dim p = Process.Start(New ProcessStartInfo(command, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim text = p.StandardOutput.ReadToEnd()
         p.WaitForExit()
-        Return text.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+        Return text
     End Function
 
 End Module

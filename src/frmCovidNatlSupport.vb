@@ -51,7 +51,6 @@ Public Class frmCovidNatlSupport
 
     Private Sub kwamokComboSet()
         Dim dt As DataTable = Nothing
-        Dim filter As String = ""
 
         cmbKwamok.Items.Clear()
 
@@ -191,7 +190,6 @@ Public Class frmCovidNatlSupport
         Dim In_ChR As New chRecord
         Dim Y As String
         Dim yy, mm As Integer
-        Dim sYmd, eYmd As String
         Dim r_sYmd, r_eYmd As String
 
         Dim pt_sYmd As String = ""
@@ -201,7 +199,7 @@ Public Class frmCovidNatlSupport
             .itAuto = itR.Auto
             .Chart = itR.Chart
             .AdmissionDate = itR.AdmissionDate
-            .SpecialCategory = itR.Yuhyung
+            .Yuhyung = itR.Yuhyung
 
             .Startymd = Format(dtpSymd.Value, "yyyyMMdd")
             .Endymd = Format(dtpEymd.Value, "yyyyMMdd")
@@ -246,7 +244,7 @@ Public Class frmCovidNatlSupport
 
             ' The new period is tested for overlap with existing Z002/Z009 records. An empty end,
             ' on either side, counts as open-ended.
-            If covidExist(.Chart, .AdmissionDate, .SpecialCategory, .Startymd, .Endymd) = True Then
+            If covidExist(.Chart, .AdmissionDate, .Yuhyung, .Startymd, .Endymd) = True Then
                 MsgBox("코로나19 국비지원으로 등록된 자료가 있습니다.!!", MsgBoxStyle.Information, "예 시 시 스 템 (주)")
                 Return False
             End If

@@ -114,7 +114,7 @@ Module modExchange
 
     Public Structure chRecord	'교체
         Dim Auto, itAuto As Double
-        Dim Chart, AdmissionDate, Saup, SpecialCategory, Startymd, Endymd As String
+        Dim Chart, AdmissionDate, Saup, Yuhyung, Startymd, Endymd As String
         Dim Jabo, Kwamok, Gubun As String
         Dim ToyakIlsu As Long
         Dim TeTime, simChk, Etc1, Etc2, Sang As String
@@ -128,7 +128,7 @@ Module modExchange
         ''' Unlike the other records, Dc starts empty here rather than "0".
         ''' </summary>
         Sub Initialize() '레코드 초기화
-            Auto = 0 : itAuto = 0 : Chart = "" : AdmissionDate = "" : Saup = "" : SpecialCategory = ""
+            Auto = 0 : itAuto = 0 : Chart = "" : AdmissionDate = "" : Saup = "" : Yuhyung = ""
             Startymd = "" : Endymd = "" : Jabo = "" : Kwamok = "" : Gubun = ""
             ToyakIlsu = 0 : TeTime = "" : simChk = "" : Etc1 = "" : Etc2 = "" : Sang = ""
             bonKumak = 0 : Etc3 = "" : Etc4 = "" : Etc5 = "" : Etc6 = "" : Etc7 = ""
@@ -239,7 +239,6 @@ Module modExchange
 
         Dim dT As New DataTable
         Dim sSql As String = ""
-        sSql = ""
         sSql &= vbLf & "SELECT bsb_station, bsb_stationname"
         sSql &= vbLf & "FROM bsbase"
         sSql &= vbLf & "WHERE bsb_index =  '1'"
@@ -260,7 +259,6 @@ Module modExchange
 
         Dim dT As New DataTable
         Dim sSql As String = ""
-        sSql = ""
         ' Two-character sub-codes (positions 3-4) under group '48'; sub-code '00' is left out.
         sSql &= vbLf & "Select substring(kt_code, 3,2) as kt_code, kt_myung"
         sSql &= vbLf & "from kt"
@@ -325,7 +323,6 @@ Module modExchange
 
         Dim dT As New DataTable
         Dim sSql As String = ""
-        sSql = ""
         sSql &= vbLf & "SELECT DISTINCT doctor_saup"
         sSql &= vbLf & "FROM doctor "
         If tHanbang = True Then
@@ -370,7 +367,6 @@ Module modExchange
 
         Dim dT As New DataTable
         Dim sSql As String = ""
-        sSql = ""
         sSql &= vbLf & "SELECT mid(kt_code, 3,2) as Code, kt_myung as Myung"
         sSql &= vbLf & "FROM kt"
         sSql &= vbLf & "WHERE mid(kt_code,1,2) = '16'"
@@ -444,10 +440,6 @@ Module modExchange
     ''' </summary>
     Public Function Bstrim(ByVal Str As String, ByVal Gu As Integer) As String
 
-        Dim Nai As Integer
-        Dim Temp As String = ""
-        Dim Nalja As String = ""
-
         If Str = "" Then Return Str
         If Gu = 0 Then
             Str = Left(Str, 3) & "/" & Mid(Str, 4, 4) & "/" & Mid(Str, 8, 2)
@@ -503,7 +495,7 @@ Module modExchange
         sSql &= vbLf & "      , ch_dccert, ch_etc11, ch_etc12, ch_etc13, ch_etc14, ch_etc15 ) "
         sSql &= vbLf & "VALUES ( "
         sSql = String.Format("{0}{1}      NULL, DATE_FORMAT(now(),'%Y%m%d%H%i%s'), '{2}', {3}, {4}, '{5}', '{6}', '{7}'", sSql, vbLf, SqlText(COMNAME), chR.Auto, chR.itAuto, SqlText(chR.Chart), SqlText(chR.AdmissionDate), SqlText(chR.Saup))
-        sSql &= vbLf & "    , '" & SqlText(chR.SpecialCategory) & "', '" & SqlText(chR.Startymd) & "', '" & SqlText(chR.Endymd) & "', '" & SqlText(chR.Jabo) & "', '" & SqlText(chR.Kwamok) & "', '" & SqlText(chR.Gubun) & "', " & chR.ToyakIlsu & ""
+        sSql &= vbLf & "    , '" & SqlText(chR.Yuhyung) & "', '" & SqlText(chR.Startymd) & "', '" & SqlText(chR.Endymd) & "', '" & SqlText(chR.Jabo) & "', '" & SqlText(chR.Kwamok) & "', '" & SqlText(chR.Gubun) & "', " & chR.ToyakIlsu & ""
         sSql &= vbLf & "    , '" & SqlText(chR.TeTime) & "', '" & SqlText(chR.simChk) & "', '" & SqlText(chR.Etc1) & "', '" & SqlText(chR.Etc2) & "', '" & SqlText(chR.Sang) & "', " & chR.bonKumak & ", '" & SqlText(chR.Etc3) & "', '" & SqlText(chR.Etc4) & "'"
         sSql &= vbLf & "    , '" & SqlText(chR.Etc5) & "', '" & SqlText(chR.Etc6) & "', '" & SqlText(chR.Etc7) & "', '" & SqlText(chR.Etc8) & "', '" & SqlText(chR.Etc9) & "', '" & SqlText(logIndex) & "', '0'"
         sSql &= vbLf & "    , DATE_FORMAT(now(),'%Y%m%d%H%i%s'), '', '', '" & SqlText(nUser) & "', '', '', NULL, NULL, NULL, '', '', ''"
@@ -586,7 +578,7 @@ Module modExchange
         sSql &= vbLf & "      , ch_dc, ch_indate, ch_update, ch_dcdate, ch_inuser, ch_upuser, ch_dcuser, ch_insign, ch_upsign, ch_dcsign, ch_incert, ch_upcert, ch_dccert"
         sSql &= vbLf & "      , ch_etc11, ch_etc12, ch_etc13, ch_etc14, ch_etc15 ) "
         sSql &= vbLf & " VALUES ( "
-        sSql &= vbLf & "        NULL, " & chR.itAuto & ", '" & SqlText(chR.Chart) & "', '" & SqlText(chR.AdmissionDate) & "', '" & SqlText(chR.Saup) & "', '" & SqlText(chR.SpecialCategory) & "', '" & SqlText(chR.Startymd) & "', '" & SqlText(chR.Endymd) & "'"
+        sSql &= vbLf & "        NULL, " & chR.itAuto & ", '" & SqlText(chR.Chart) & "', '" & SqlText(chR.AdmissionDate) & "', '" & SqlText(chR.Saup) & "', '" & SqlText(chR.Yuhyung) & "', '" & SqlText(chR.Startymd) & "', '" & SqlText(chR.Endymd) & "'"
         sSql &= vbLf & "      , '" & SqlText(chR.Jabo) & "', '" & SqlText(chR.Kwamok) & "', '" & SqlText(chR.Gubun) & "', " & chR.ToyakIlsu & ", '" & SqlText(chR.TeTime) & "', '" & SqlText(chR.simChk) & "', '" & SqlText(chR.Etc1) & "'"
         sSql &= vbLf & "      , '" & SqlText(chR.Etc2) & "', '" & SqlText(chR.Sang) & "', " & chR.bonKumak & ", '" & SqlText(chR.Etc3) & "', '" & SqlText(chR.Etc4) & "', '" & SqlText(chR.Etc5) & "', '" & SqlText(chR.Etc6) & "', '" & SqlText(chR.Etc7) & "'"
         sSql &= vbLf & "      , '" & SqlText(chR.Etc8) & "', '" & SqlText(chR.Etc9) & "', '" & SqlText(chR.Etc10) & "', '0', DATE_FORMAT(now(),'%Y%m%d%H%i%s'), '', '', '" & SqlText(chR.inUser) & "', '', ''"
@@ -874,8 +866,7 @@ Module modExchange
         Next
 
         dT = Nothing
-        stationSeek = sTmp
-        Return stationSeek
+        Return sTmp
     End Function
 
     ''' <summary>
@@ -1175,7 +1166,7 @@ Module modExchange
             .Chart = Trim(dR("ch_chart") & "")
             .AdmissionDate = Trim(dR("ch_ibymd") & "")
             .Saup = Trim(dR("ch_saup") & "")
-            .SpecialCategory = Trim(dR("ch_yuhyung") & "")
+            .Yuhyung = Trim(dR("ch_yuhyung") & "")
             .Startymd = Trim(dR("ch_startymd") & "")
             .Endymd = Trim(dR("ch_endymd") & "")
             .Jabo = Trim(dR("ch_jabo") & "")
@@ -1301,9 +1292,7 @@ Module modExchange
         If oDS.Rows.Count = 0 Then
             ichAutoSeek = 0
         Else
-            ' DataRow column lookup ignores case when there is no exact match, so "chAuto" finds
-            ' the chauto alias.
-            ichAutoSeek = oDS.Rows(0).Item("chAuto")
+            ichAutoSeek = oDS.Rows(0).Item("chauto")
         End If
         oDS = Nothing
 
@@ -1479,7 +1468,7 @@ Module modExchange
 
         ' Reset before the file check, so a capture that produced no image leaves "0" rather than
         ' the previous signature's key.
-        EMRSignAuto = 0
+        EMRSignAuto = "0"
 
         If Dir(imgFile) = "" Then Exit Function
 

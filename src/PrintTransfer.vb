@@ -19,7 +19,7 @@ Public Class PrintTransfer
     Sub Print(ByVal bshAuto As Long)
         SetPrtStructByAuto(bshAuto)
         Dim docToPrint As New System.Drawing.Printing.PrintDocument()
-        AddHandler docToPrint.PrintPage, AddressOf p
+        AddHandler docToPrint.PrintPage, AddressOf OnPrintPage
         docToPrint.Print()
     End Sub
 
@@ -27,10 +27,8 @@ Public Class PrintTransfer
     ''' Always returns at least one bitmap, even when the request and reply text are both empty.
     ''' </summary>
     Function GetBitmapList(ByVal bshAuto As Long) As List(Of Bitmap)
-        Dim resultList As List(Of Bitmap)
         SetPrtStructByAuto(bshAuto)
-        resultList = GetBmpList()
-        Return resultList
+        Return GetBmpList()
     End Function
 
     Private Sub SetPrtStructByAuto(ByVal bshAuto As Long)
@@ -79,7 +77,7 @@ Public Class PrintTransfer
         Return resultList
     End Function
 
-    Private Sub p(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub OnPrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs)
         Dim PD As New pelnodexDrawPrint.clsDrawPrint
         PD.Set_Position(e, 100, 150, 0, 0)
         prtR.nowPage += 1
@@ -125,7 +123,7 @@ Public Class PrintTransfer
     End Sub
 
     Private Sub transferPrintData(ByVal dPrt As pelnodexDrawPrint.clsDrawPrint)
-        Dim i, saveI, lineIndex As Integer
+        Dim i, lineOnPage, lineIndex As Integer
         With prtR.bshR
             ' The page counter is shown only on multi-page notes.
             If prtR.Page > 1 Then
@@ -159,8 +157,8 @@ Public Class PrintTransfer
             ' Eleven request rows of 3 units fill rows 23 to 56, just above the heading at 57.
             ' Page 2 starts at request index 11.
             i = 23
-            For saveI = 0 To 10
-                lineIndex = (prtR.nowPage - 1) * 11 + saveI
+            For lineOnPage = 0 To 10
+                lineIndex = (prtR.nowPage - 1) * 11 + lineOnPage
                 If lineIndex > UBound(.Requests) Then Exit For
                 dPrt.myCelText_ForVB(.Requests(lineIndex), i, i + 3, 7, 95, "L")
                 i = i + 3
@@ -176,8 +174,8 @@ Public Class PrintTransfer
             ' Twenty-six reply rows fill rows 60 to 138, above the footer rule at 140. Page 3
             ' starts at reply index 52.
             i = 60
-            For saveI = 0 To 25
-                lineIndex = (prtR.nowPage - 1) * 26 + saveI
+            For lineOnPage = 0 To 25
+                lineIndex = (prtR.nowPage - 1) * 26 + lineOnPage
                 If lineIndex > UBound(.Replys) Then Exit For
                 dPrt.myCelText_ForVB(.Replys(lineIndex), i, i + 3, 7, 95, "L")
                 i = i + 3
@@ -195,17 +193,17 @@ Public Class PrintTransfer
         End If
         ' The first four characters pick the table, and characters from the seventh on give the
         ' row key. For example, 123456789 reads table emrsign1234, es_auto 789.
-        Dim dbName As String = "emrsign" & Left(esNumber, 4)
+        Dim tableName As String = "emrsign" & Left(esNumber, 4)
         Dim esAuto As Double = Val(Mid(esNumber, 7))
 
-        If TableExist(myCon, "", WSREC.DBDir, dbName, False) = False Then
+        If TableExist(myCon, "", WSREC.DBDir, tableName, False) = False Then
             Return Nothing
         End If
 
         Dim dTbl As DataTable
         Dim strSQL As String
 
-        strSQL = " SELECT es_sign FROM " & dbName & " "
+        strSQL = " SELECT es_sign FROM " & tableName & " "
         strSQL = strSQL & " WHERE es_auto = " & esAuto
         dTbl = My_SELECT(myCon, strSQL, WSREC.DBDir)
 

@@ -10,8 +10,8 @@ Partial Public Class frmExchange
         Dim argChangeBSCode As String = ""
         Dim argChangeReason As String = ""
         Dim argChangeBedReason As String = ""
-        Dim argChangeSayu As String = ""
-        Dim argBedReasonChk As String
+        Dim argChangeBedReasonText As String = ""
+        Dim argNotDeferBed As String
         With sprChange.Sheets(0)
             argChangeYmd = Replace(.Cells(e.Row, .Columns("적용일자").Index).Value, "-", "")
             ' Rows whose 적용일자 does not form a date once formatted (for example 20240315 becomes
@@ -24,11 +24,11 @@ Partial Public Class frmExchange
             argChangeBSCode = Replace(.Cells(e.Row, .Columns("bscode").Index).Value, "/", "")
             argChangeReason = Trim(.Cells(e.Row, .Columns("변경사유").Index).Value)
             argChangeBedReason = Trim(.Cells(e.Row, .Columns("입원사유").Index).Value)
-            argChangeSayu = Trim(.Cells(e.Row, .Columns("사유내용").Index).Value)
+            argChangeBedReasonText = Trim(.Cells(e.Row, .Columns("사유내용").Index).Value)
             ' The grid holds the flag as a Boolean, but bsDisplay receives it as "1" or "0".
-            argBedReasonChk = If(CBool(.Cells(e.Row, .Columns("감산유예적용안함").Index).Value), "1", "0")
+            argNotDeferBed = If(CBool(.Cells(e.Row, .Columns("감산유예적용안함").Index).Value), "1", "0")
         End With
-        bsDisplay(argChangeYmd, argChangeStime, argChangeJincode, argChangeBSCode, argChangeReason, argChangeBedReason, argChangeSayu, argBedReasonChk, True)
+        bsDisplay(argChangeYmd, argChangeStime, argChangeJincode, argChangeBSCode, argChangeReason, argChangeBedReason, argChangeBedReasonText, argNotDeferBed, True)
     End Sub
 
     Private Sub btn_mSave_Click(sender As Object, e As EventArgs) Handles btn_mSave.Click
@@ -212,17 +212,17 @@ Partial Public Class frmExchange
         ' deferBedVisible turns it on.
         chkNotDeferBed.Checked = False
         chkNotDeferBed.Visible = False
-        Dim argJinCode As String = cmbJinchal.Tag
+        Dim argSaup As String = cmbJinchal.Tag
         ' With no positive code in cmbJinchal.Tag there is nothing to check against.
-        If Val(argJinCode) < 1 Then Return
+        If Val(argSaup) < 1 Then Return
         Dim argDate As String = Format(dtpYmd.Value, "yyyyMMdd")
         ' Each part is zero-padded to a fixed width, so dong 1, sil 12, bed 3 gives "001001203".
         ' An empty box still pads to zeros.
-        Dim argBed As String = Format(Val(txtDong.Text), "000") & Format(Val(txtSil.Text), "0000") & Format(Val(txtBed.Text), "00")
+        Dim argBSCode As String = Format(Val(txtDong.Text), "000") & Format(Val(txtSil.Text), "0000") & Format(Val(txtBed.Text), "00")
         ' The length is 9 unless a part is wider than its pad, for example sil 12345. Such codes
         ' are rejected.
-        If Trim(argBed) = "" Or Len(argBed) <> 9 Then Return
-        deferBedVisible(argJinCode, argBed, argDate)
+        If Trim(argBSCode) = "" Or Len(argBSCode) <> 9 Then Return
+        deferBedVisible(argSaup, argBSCode, argDate)
     End Sub
 
     Private Sub chk_Exchange_CheckedChanged(sender As Object, e As EventArgs) Handles chk_Exchange.CheckedChanged

@@ -40,7 +40,7 @@ Partial Public Class frmExchange
         If dt.Rows.Count < 1 Then
             deferBedSeek = False
         Else
-            Gubun = UCase(Trim(Trim(dt.Rows(0).Item("bs_gubun") & "")))
+            Gubun = UCase(Trim(dt.Rows(0).Item("bs_gubun") & ""))
             Select Case Gubun
                 Case "1", "2", "3", "4", "5", "6", "7", "8", "9", "10", "11", "12", "13", "14", "S"
                 Case Else
@@ -48,7 +48,7 @@ Partial Public Class frmExchange
             End Select
             ' Only the first matching row is read; True only when its bs_etc3 is "1", False when
             ' no period covers Ymd.
-            deferBedSeek = IIf(Trim(Trim(dt.Rows(0).Item("bs_etc3") & "")) = "1", True, False)
+            deferBedSeek = IIf(Trim(dt.Rows(0).Item("bs_etc3") & "") = "1", True, False)
         End If
 
         dt.Dispose()
@@ -124,7 +124,7 @@ Partial Public Class frmExchange
         Dim bshJinName As String
         Dim bshJincode As String
 
-        Dim wardNew As String = "0"    '감산유예적용안함
+        Dim notDeferBed As String = "0"    '감산유예적용안함
 
         With sprChange.Sheets(0)
             ' Old rows are cleared first so a new search never mixes in the previous admission's
@@ -158,11 +158,11 @@ Partial Public Class frmExchange
                 bshymd = Trim(row("bsh_ymd") & "")
                 bshJincode = Trim(row("bsh_jinchal") & "")
                 bshJinName = doctorNameSeek(bshJincode, bshymd)
-                wardNew = Trim(row("bsh_etc3") & "")
+                notDeferBed = Trim(row("bsh_etc3") & "")
 
                 ' Blank, null or any value other than "1" counts as "0", so the checkbox is ticked
                 ' only for "1".
-                If Trim(wardNew) <> "1" Then wardNew = "0"
+                If Trim(notDeferBed) <> "1" Then notDeferBed = "0"
 
                 ' An 8-digit value gets hyphens after the year and month; a blank date gives
                 ' "0000-00-00".
@@ -177,7 +177,7 @@ Partial Public Class frmExchange
                 .Cells(i, .Columns("bshauto").Index).Value = Trim(row("bsh_auto") & "")
                 .Cells(i, .Columns("입원사유").Index).Value = Trim(row("bsh_etc1") & "")
                 .Cells(i, .Columns("사유내용").Index).Value = Trim(row("bsh_etc2") & "")
-                .Cells(i, .Columns("감산유예적용안함").Index).Value = Trim(wardNew) = "1"
+                .Cells(i, .Columns("감산유예적용안함").Index).Value = Trim(notDeferBed) = "1"
             Next
         End With
 

@@ -72,7 +72,7 @@ Partial Public Class frmTransfer
 
     Private Sub btnBatchSave_Click(sender As Object, e As EventArgs) Handles btnBatchSave.Click
 
-        Dim tmpStr As String, tmpAddJinchal As String
+        Dim tmpStr As String, tmpEymd As String
 
         Dim my_Ymd As String = Format(dtpYmd.Value, "yyyyMMdd")
         ' The clinic code is the first two characters of the combo text; Val below 1 means no
@@ -140,7 +140,7 @@ Partial Public Class frmTransfer
 
                     ' Computed before the note is written. The result is only handed on to
                     ' dataExchange.
-                    tmpAddJinchal = endDateSeek(tmpBshR.Chart, tmpBshR.AdmissionDate, tmpBshR.Teymd, tmpBshR.Ymd)
+                    tmpEymd = endDateSeek(tmpBshR.Chart, tmpBshR.AdmissionDate, tmpBshR.Teymd, tmpBshR.Ymd)
 
                     If tmpBshR.Auto = 0 Then
                         tmpBshR.Time = Format(Now, "HHmm")
@@ -150,7 +150,7 @@ Partial Public Class frmTransfer
                         tmpBshR.Status = "0" : If Trim(tmpBshR.Request) <> "" Then tmpBshR.Status = "1"
                         tmpBshR.reqSign = EMRSignAuto
 
-                        tmpBshR.repSign = 0
+                        tmpBshR.repSign = "0"
                         If Trim(UserRecord.Part) = "9" AndAlso Trim(tmpBshR.Reply) <> "" Then
                             tmpBshR.Status = "2" : tmpBshR.repSign = EMRSignAuto
                         End If
@@ -168,7 +168,7 @@ Partial Public Class frmTransfer
                         tmpBshR.Status = "0" : If Trim(tmpBshR.Request) <> "" Then tmpBshR.Status = "1"
                         tmpBshR.reqSign = EMRSignAuto
 
-                        tmpBshR.repSign = 0
+                        tmpBshR.repSign = "0"
 
                         tmpStr = " UPDATE bsh SET "
                         tmpStr = tmpStr & " bsh_ymd = '" & SqlText(tmpBshR.Ymd) & "', "
@@ -190,10 +190,10 @@ Partial Public Class frmTransfer
 
                     Call ItJinchalUpdate(tmpBshR.itAuto)
                     Call bshLogTableInsert(tmpBshR, "Transfer Note", UserRecord.ID)
-                    Call dataExchange(tmpBshR, my_Ymd, tmpAddJinchal, chkPRNExchange.Checked)
+                    Call dataExchange(tmpBshR, my_Ymd, tmpEymd, chkPRNExchange.Checked)
 
-                    ' For example, 3 of 12 rows scanned gives 25. The last row always gives 100,
-                    ' even when it was skipped.
+                    ' For example, 3 of 12 rows scanned gives 25. Skipped rows do not update the bar,
+                    ' so it reaches 100 only when the last row is processed.
                     Bar.Value = ProcesCount / RowCount * 100
 
                 End If

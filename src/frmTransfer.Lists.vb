@@ -311,17 +311,17 @@ Partial Public Class frmTransfer
             If Trim(Teymd) <> "" Then
                 Return Trim(Teymd)
             Else
-                Dim iwork = 7
+                Dim stayDays = 7
                 If IsNumeric(WSREC.Setup103) Then
-                    iwork = WSREC.Setup103
+                    stayDays = WSREC.Setup103
                 End If
-                If iwork > 31 Then
-                    iwork = 31
+                If stayDays > 31 Then
+                    stayDays = 31
                 End If
                 ' With no later row and no discharge date, the span lasts Setup103 days, counting
                 ' the start day. It defaults to 7 and is capped at 31. With 7, the end is the
                 ' start day plus 6.
-                Return Format$(DateAdd("d", iwork - 1, Format$(Val(ymd), "0000-00-00")), "yyyyMMdd")
+                Return Format$(DateAdd("d", stayDays - 1, Format$(Val(ymd), "0000-00-00")), "yyyyMMdd")
             End If
         Else
             ' A later row was found, so this span ends the day before that row's date.
@@ -348,7 +348,7 @@ Partial Public Class frmTransfer
         With Cmb
             ' The typed or displayed text is put back after the list is rebuilt, unless it was
             ' blank.
-            Dim tChar As String = .Text
+            Dim tText As String = .Text
             .Items.Clear()
 
             sql = " SELECT doctor_code, doctor_myung, doctor_name, doctor_jungji FROM doctor "
@@ -379,8 +379,8 @@ Partial Public Class frmTransfer
 
             dt = Nothing
 
-            If Trim(tChar) <> "" Then
-                .Text = tChar
+            If Trim(tText) <> "" Then
+                .Text = tText
             End If
 
         End With

@@ -100,7 +100,7 @@ Partial Public Class frmTransfer
             End If
             wR.reqSign = EMRSignAuto
             '요청한 진료실=>Transfer전환
-            wR.repSign = CStr(0)
+            wR.repSign = "0"
             If Trim(UserRecord.Part) = "9" Then
                 If Trim(wR.Reply) <> "" Then
                     wR.Status = "2"
@@ -117,7 +117,7 @@ Partial Public Class frmTransfer
                 wR.Status = "1"
                 wR.reqSign = EMRSignAuto
                 '요청한 진료실=>Transfer전환
-                wR.repSign = CStr(0)
+                wR.repSign = "0"
                 If Trim(wR.Reply) <> "" Then
                     wR.Status = "2"
                     wR.repSign = EMRSignAuto
@@ -145,8 +145,8 @@ Partial Public Class frmTransfer
                 My_EXECUTE(myCon, SQL, WSREC.DBDir)
             Else
                 If TRANSFERINDEX Then
-                    wR.reqSign = CStr(0)
-                    wR.repSign = CStr(0)
+                    wR.reqSign = "0"
+                    wR.repSign = "0"
                     If Trim(wR.Reply) <> "" Then
                         wR.Status = "2"
                         wR.repSign = EMRSignAuto
@@ -171,7 +171,7 @@ Partial Public Class frmTransfer
                     End If
                     wR.reqSign = EMRSignAuto
                     '요청한 진료실=>Transfer전환
-                    wR.repSign = CStr(0)
+                    wR.repSign = "0"
 
 
                     SQL = " UPDATE bsh SET "

@@ -84,8 +84,8 @@ Partial Public Class frmTransfer
     Friend TRANSFERINDEX As Boolean
     Friend PJinchal As String
     ''' <summary>
-    ''' Dim at class level is Private, so only this class's own code can read or change these two
-    ''' fields.
+    ''' Dim at class level is Private, so only this class's own code can read or change this
+    ''' field.
     ''' </summary>
     Dim CurrentBshRecord As modExchange.bshRecord
 

@@ -45,10 +45,10 @@ Partial Public Class frmStayingOver
         nsolR.Sex = Trim(tmpDt.Rows(0)("it_sex") & "")
         nsolR.Age = myVal(Microsoft.VisualBasic.Left(AgeCalculate(SelectedStay.Symd, tmpBirth), 3))
         nsolR.Kwamok = Trim(tmpDt.Rows(0)("ch_kwamok") & "")
-        Dim tmpBsCode As String
-        tmpBsCode = bshJinchalSeek(myCon, nsolR.Chart, nsolR.AdmissionDate, nsolR.Symd, nsolR.bsCode)
+        Dim jinchal As String
+        jinchal = bshJinchalSeek(myCon, nsolR.Chart, nsolR.AdmissionDate, nsolR.Symd, nsolR.bsCode)
 
-        nsolR.Doctor = doctorNameSeek(tmpBsCode, nsolR.Symd)
+        nsolR.Doctor = doctorNameSeek(jinchal, nsolR.Symd)
 
         tmpDt = Nothing
         Return True

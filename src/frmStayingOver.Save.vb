@@ -103,14 +103,13 @@ Partial Public Class frmStayingOver
     Private Function StaySave(Optional ByVal formClose As Boolean = True) As Boolean
         Dim sqlStr As String
         Dim etmStr As String
-        Dim stmStr As String
         Dim eymdstr As String
-        Dim symdstr As String
+        Dim dayAfterStartStr As String
         Dim saveMsg As Boolean
         Dim nsolR As stayOverListRecord = SelectedStay
         With nsolR
-            .Index = 0
-            If chk_Stayout.Checked Then .Index = 1
+            .Index = "0"
+            If chk_Stayout.Checked Then .Index = "1"
             .Symd = Format(dt_SYmd.Value, "yyyyMMdd")
             .sTime = Format(dt_STime.Value, "HHmmss")
             .guardianName = Trim(com_GuardianName.Text)
@@ -141,12 +140,11 @@ Partial Public Class frmStayingOver
                 Exit Function
             End If
 
-            stmStr = .Symd + .sTime
             etmStr = .Eymd + .eTime
             ' This is the moment exactly 24 hours after the start. For a start at 09:30 on day D
             ' it is D+1 followed by 093000, compared against the end date and time joined the same
             ' way.
-            symdstr = Format(DateAdd("d", 1, Format(myVal(.Symd), "0000-00-00")), "yyyyMMdd") + .sTime
+            dayAfterStartStr = Format(DateAdd("d", 1, Format(myVal(.Symd), "0000-00-00")), "yyyyMMdd") + .sTime
             Select Case Trim(.Index)
                 Case "1"
                     If .Symd = .Eymd Then
@@ -154,7 +152,7 @@ Partial Public Class frmStayingOver
                         StaySave = False
                         Exit Function
                     End If
-                    If Trim$(etmStr) < Trim$(symdstr) Then
+                    If Trim$(etmStr) < Trim$(dayAfterStartStr) Then
                         If Msg("외박 시간이 24시간미만입니다. 그래도 계속 하시겠습니까?", MessageBoxButtons.YesNo) = System.Windows.Forms.DialogResult.No Then
                             StaySave = False
                             Exit Function
@@ -163,7 +161,7 @@ Partial Public Class frmStayingOver
                 Case Else
                     ' An outing must end before that 24-hour mark. An overnight leave ending
                     ' before it only asks for confirmation.
-                    If Trim$(etmStr) >= Trim$(symdstr) Then
+                    If Trim$(etmStr) >= Trim$(dayAfterStartStr) Then
                         Msg("외출인경우 기간이 24시간 미만이어야합니다.!!")
                         StaySave = False
                         Exit Function

@@ -77,8 +77,7 @@ Partial Public Class frmStayingOver
         epanDamdang.Text = ""
 
         ' The doctor list is built for today's date, not for the leave date being opened.
-        Dim k As String = Format(Date.Now(), "yyyyMMdd")
-        Call ComboJinchalSet(k)
+        Call ComboJinchalSet(Format(Date.Now(), "yyyyMMdd"))
         '해당일자에 외출,외박 기록이 있는지 확인
 
         SelectedStay = New stayOverListRecord

@@ -23,7 +23,7 @@ Public Class frmStayingOverList
         Dim DifTotalMinutes As Long, DifHour As Long, difMinute As Long
 
         Dim StationCode As String = ""
-        Dim m_staionRec As stayOverListRecord
+        Dim stayRec As stayOverListRecord
         Dim liRow As Integer = 0
         Dim Yuhyung As String, jinchal As String
 
@@ -108,19 +108,19 @@ And sol_symd <= '{1}' "
         With spr_StayingOver.ActiveSheet
             .RowCount = dtList.Rows.Count
             For liRow = 0 To dtList.Rows.Count - 1
-                m_staionRec = solReadFromRs(dtList.Rows(liRow), False)
+                stayRec = solReadFromRs(dtList.Rows(liRow), False)
                 Yuhyung = Trim(dtList.Rows(liRow)("yuhyung") & "")
                 jinchal = Trim(dtList.Rows(liRow)("jinchal") & "")
-                m_staionRec.indexName = Trim(dtList.Rows(liRow)("index_name") & "")
-                m_staionRec.checkName = Trim(dtList.Rows(liRow)("check_name") & "")
+                stayRec.indexName = Trim(dtList.Rows(liRow)("index_name") & "")
+                stayRec.checkName = Trim(dtList.Rows(liRow)("check_name") & "")
 
-                If Trim(m_staionRec.Check) >= "1" Then
+                If Trim(stayRec.Check) >= "1" Then
                     ' Stored dates and times are numeric digit strings, e.g. 20170801 becomes
                     ' "2017-08-01" and 93000 becomes "09:30:00".
-                    dtStartYmdTime = CDate(Format(myVal(m_staionRec.Symd), "0000-00-00") &
-                                            " " & Format(myVal(m_staionRec.sTime), "00:00:00"))
-                    dtEndYmdTime = CDate(Format(myVal(m_staionRec.Rymd), "0000-00-00") &
-                                            " " & Format(myVal(m_staionRec.rTime), "00:00:00"))
+                    dtStartYmdTime = CDate(Format(myVal(stayRec.Symd), "0000-00-00") &
+                                            " " & Format(myVal(stayRec.sTime), "00:00:00"))
+                    dtEndYmdTime = CDate(Format(myVal(stayRec.Rymd), "0000-00-00") &
+                                            " " & Format(myVal(stayRec.rTime), "00:00:00"))
                     ' Duration is computed for every row that shows a return date (check "1" or later).
                     ' Example: from 20170801 093000 to 20170802 110000 is 1530 minutes, which gives
                     ' 25 hours and 30 minutes and shows as "25:30".
@@ -131,36 +131,36 @@ And sol_symd <= '{1}' "
 
                 ' Columns are found by the Tag names set in the designer; changing a Tag there
                 ' breaks these lookups.
-                .Cells(liRow, .Columns("차트번호").Index).Value = m_staionRec.Chart
-                .Cells(liRow, .Columns("수진자명").Index).Value = m_staionRec.Suname
-                .Cells(liRow, .Columns("성").Index).Value = m_staionRec.Sex
-                .Cells(liRow, .Columns("나이").Index).Value = m_staionRec.Age
+                .Cells(liRow, .Columns("차트번호").Index).Value = stayRec.Chart
+                .Cells(liRow, .Columns("수진자명").Index).Value = stayRec.Suname
+                .Cells(liRow, .Columns("성").Index).Value = stayRec.Sex
+                .Cells(liRow, .Columns("나이").Index).Value = stayRec.Age
                 .Cells(liRow, .Columns("유형").Index).Value = Yuhyung
                 CellX(spr_StayingOver.ActiveSheet, liRow, "진").Value = jinchal
-                .Cells(liRow, .Columns("입원일자").Index).Value = Format(myVal(m_staionRec.AdmissionDate), "0000-00-00")
+                .Cells(liRow, .Columns("입원일자").Index).Value = Format(myVal(stayRec.AdmissionDate), "0000-00-00")
                 ' The room code is split as characters 1–3, 4–7 and 8–9, so "ABC1234XY" shows as
                 ' "ABC/1234/XY".
-                .Cells(liRow, .Columns("병실").Index).Value = Microsoft.VisualBasic.Left(m_staionRec.bsCode, 3) + "/" + Microsoft.VisualBasic.Mid(m_staionRec.bsCode, 4, 4) + "/" + Microsoft.VisualBasic.Mid(m_staionRec.bsCode, 8, 2)
+                .Cells(liRow, .Columns("병실").Index).Value = Microsoft.VisualBasic.Left(stayRec.bsCode, 3) + "/" + Microsoft.VisualBasic.Mid(stayRec.bsCode, 4, 4) + "/" + Microsoft.VisualBasic.Mid(stayRec.bsCode, 8, 2)
 
-                .Cells(liRow, .Columns("외출외박").Index).Value = m_staionRec.indexName
-                If Trim(m_staionRec.Index) = "1" Then
+                .Cells(liRow, .Columns("외출외박").Index).Value = stayRec.indexName
+                If Trim(stayRec.Index) = "1" Then
                     .Cells(liRow, .Columns("외출외박").Index).ForeColor = Color.Blue
                 End If
-                .Cells(liRow, .Columns("상태").Index).Value = m_staionRec.checkName
+                .Cells(liRow, .Columns("상태").Index).Value = stayRec.checkName
                 ' This is a string comparison, so any check value sorting at or after "1" is
                 ' coloured red and an empty value is not.
-                If Trim(m_staionRec.Check) >= "1" Then
+                If Trim(stayRec.Check) >= "1" Then
                     .Cells(liRow, .Columns("상태").Index).ForeColor = Color.Red
                 End If
-                .Cells(liRow, .Columns("외출/외박시작일자").Index).Value = Format(myVal(m_staionRec.Symd), "0000-00-00") & " " & Format(myVal(m_staionRec.sTime), "00:00:00")
-                If Trim(m_staionRec.Check) >= "1" Then
-                    .Cells(liRow, .Columns("외출/외박귀원일자").Index).Value = Format(myVal(m_staionRec.Rymd), "0000-00-00") & " " & Format(myVal(m_staionRec.rTime), "00:00:00")
+                .Cells(liRow, .Columns("외출/외박시작일자").Index).Value = Format(myVal(stayRec.Symd), "0000-00-00") & " " & Format(myVal(stayRec.sTime), "00:00:00")
+                If Trim(stayRec.Check) >= "1" Then
+                    .Cells(liRow, .Columns("외출/외박귀원일자").Index).Value = Format(myVal(stayRec.Rymd), "0000-00-00") & " " & Format(myVal(stayRec.rTime), "00:00:00")
                     '소요시간
                     .Cells(liRow, .Columns("소요시간").Index).Value = Format(DifHour, "#,##0") & ":" & Format(difMinute, "00")
                 End If
-                .Cells(liRow, .Columns("사유").Index).Value = m_staionRec.Reason
+                .Cells(liRow, .Columns("사유").Index).Value = stayRec.Reason
                 ' The hidden Auto column holds the key that the double-click handler reads.
-                .Cells(liRow, .Columns("Auto").Index).Value = m_staionRec.Auto
+                .Cells(liRow, .Columns("Auto").Index).Value = stayRec.Auto
                 ' The reason column wraps, so the row grows to fit its text.
                 .Rows(liRow).Height = .Rows(liRow).GetPreferredHeight
             Next
@@ -360,17 +360,17 @@ And sol_symd <= '{1}' "
     End Sub
 
     Private Sub stayOverShow(solAuto As Double)
-        Dim frmList As New frmStayingOver
-        frmList.CurrentUser = ExUsrR
+        Dim frmStay As New frmStayingOver
+        frmStay.CurrentUser = ExUsrR
 
-        frmList.Left = 0
-        frmList.Top = 0
+        frmStay.Left = 0
+        frmStay.Top = 0
 
         ' The detail form is shown only when staySetting returns True.
-        If frmList.staySetting(solAuto, True) = True Then
-            frmList.ShowDialog()
+        If frmStay.staySetting(solAuto, True) = True Then
+            frmStay.ShowDialog()
         End If
-        frmList = Nothing
+        frmStay = Nothing
     End Sub
 
 End Class

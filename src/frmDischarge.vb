@@ -182,10 +182,7 @@ Public Class frmDischarge
         Dim Ymd As String = Format(dt_TYmd.Value, "yyyyMMdd")
         Dim Tetime As String = Format(dt_TTime.Value, "HHmm")
         Dim Chart As String = txt_chart.Text
-        Dim Suname As String = txt_suName.Text
         Dim IbYmd As String = Format(dt_ibYmd.Value, "yyyyMMdd")
-        Dim Ibtime As String = dt_ibYmd.Tag
-        Dim bsCode As String = Mid(txt_bySill.Text, 1, 3)
 
         If Not IsDate(Dtrim(Ymd)) Then
             Msg("퇴원일자를 확인하세요.!!", MessageBoxButtons.OK, 1, "")
@@ -243,7 +240,6 @@ AND it_tedaegi = '2'"
     ''' and the Save handler relies on that before calling SimsaSave.
     ''' </summary>
     Private Function BSave() As Boolean
-        Dim dt As DataTable = New DataTable
         Dim sql As String = Nothing
 
         Dim Ymd As String = Format(dt_TYmd.Value, "yyyyMMdd")
@@ -252,7 +248,6 @@ AND it_tedaegi = '2'"
         Dim Suname As String = txt_suName.Text
 
         Dim IbYmd As String = Format(dt_ibYmd.Value, "yyyyMMdd")
-        Dim Ibtime As String = dt_ibYmd.Tag
 
         Dim bsCode As String = Mid(txt_bySill.Text, 1, 3)
 
@@ -392,8 +387,6 @@ AND it_tedaegi = '2'"
         Dim sql As String
 
         Dim IbYmd As String = Format(dt_ibYmd.Value, "yyyyMMdd")
-        Dim Ibtime As String = dt_ibYmd.Tag
-        Dim bsCode As String = Mid(txt_bySill.Text, 1, 3)
 
         If Not DataCheck(Chart, DischargeYmd) Then
             Return

@@ -7,7 +7,6 @@ Public Class frmLicenseExchange
     Public Hanbang As Boolean
     Public baseKind As String = ""
 
-    Private ComBoxCh As Boolean = False
     Public ExUsrR As pelnodexVarSetup.clsVarSetup.userRecord
 
     ''' <summary>

@@ -98,6 +98,9 @@ Public Module ControlEvents
 
 End Module
 
+''' <summary>
+''' Raises a grid's cell event (CellClick, CellDoubleClick) for a left click on row and column, as the mouse does.
+''' </summary>
 Public Module Grid
     Public Sub RaiseCell(spread As FarPoint.Win.Spread.FpSpread, eventName As String, row As Integer, column As Integer)
         Dim handler = CType(GetType(FarPoint.Win.Spread.FpSpread).GetField(eventName & "Event", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(spread), [Delegate])

@@ -262,7 +262,3 @@ Public Class frmExchangeTests
     End Sub
 
 End Class
-
-''' <summary>
-''' Raises a grid's cell event (CellClick, CellDoubleClick) for a left click on row and column, as the mouse does.
-''' </summary>

@@ -12,8 +12,6 @@ Public Class clsSeek
     Public Function SoSearch2(ByVal gubun As String) As SoModel
         Dim result As New SoModel
         result.gubun = SoGubunOf(gubun)
-        result.code = ""
-        result.myung = ""
         Dim row As DataRow = Pick(modCommon.myCon, modCommon.WSREC.DBDir, gubun)
         If row IsNot Nothing Then
             result.code = row("so_code") & ""

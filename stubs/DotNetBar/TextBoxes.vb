@@ -22,7 +22,7 @@ Namespace DevComponents.DotNetBar.Controls
         End Sub
 
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
-            If PreventEnterBeep AndAlso e.KeyChar = ChrW(13) Then e.Handled = True
+            If PreventEnterBeep AndAlso e.KeyChar = ControlChars.Cr Then e.Handled = True
             MyBase.OnKeyPress(e)
         End Sub
     End Class

@@ -339,9 +339,9 @@ Namespace Global.FarPoint.Win.Spread
         Public Sub SetClip(row As Integer, column As Integer, rowCount As Integer, columnCount As Integer, value As String)
             NormalizeRange(row, rowCount, Me.RowCount)
             NormalizeRange(column, columnCount, Me.ColumnCount)
-            Dim lines = If(value, "").Replace(vbCrLf, vbLf).Split(ChrW(10))
+            Dim lines = If(value, "").Replace(vbCrLf, vbLf).Split(ControlChars.Lf)
             For i = 0 To Math.Min(rowCount, lines.Length) - 1
-                Dim parts = lines(i).Split(ChrW(9))
+                Dim parts = lines(i).Split(ControlChars.Tab)
                 For j = 0 To Math.Min(columnCount, parts.Length) - 1
                     Dim d = GetCellData(False, row + i, column + j, False)
                     Dim current = FormatValue(If(d Is Nothing, Nothing, d.Value))
